@@ -55,7 +55,7 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
             Dim oOutlookApp As Outlook.Application
 
             objType = addInInst.GetType()
-            oAppRoot = objType.InvokeMember("ProgID", BindingFlags.Public Or BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, addInInst, Nothing)
+            oAppRoot = objType.InvokeMember("ProgID", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, addInInst, Nothing)
 
             strProgID = CType(oAppRoot, String)
             strKeyName = "Software\Microsoft\Office\Outlook\Addins\" & strProgID
@@ -533,7 +533,7 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
         End Try
     End Sub
 
-    Private Sub cbbAbout_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean)
+    Private Sub cbbAbout_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles cbbSetup.Click
         Dim frmPassword As SyreVik.frmSettings
         frmPassword = New SyreVik.frmSettings
 

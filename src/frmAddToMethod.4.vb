@@ -227,7 +227,7 @@ Partial Public Class frmAddToMethod
                                         comboSearch2.Items.Add(strFieldName)
                                         ' ContactEmail becomes the preselected Case search field.
                                         comboSearch2.Text = strFieldName
-                                    ElseIf strFieldName.ToUpper() = "RecordID" Then
+                                    ElseIf strFieldName.ToUpper() = "RECORDID" Then
                                         comboSearch2.Items.Add("Case No.")
                                     Else
                                         comboSearch2.Items.Add(strFieldName)
@@ -239,7 +239,7 @@ Partial Public Class frmAddToMethod
                                         ' CustomerEmail becomes the preselected Opportunity search
                                         ' field.
                                         comboSearch2.Text = strFieldName
-                                    ElseIf strFieldName.ToUpper() = "RecordID" Then
+                                    ElseIf strFieldName.ToUpper() = "RECORDID" Then
                                         comboSearch2.Items.Add("Oppt. No.")
                                     Else
                                         comboSearch2.Items.Add(strFieldName)

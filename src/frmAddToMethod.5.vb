@@ -38,7 +38,7 @@ Partial Public Class frmAddToMethod
             If txtSearch1.Text.Trim = "" Then
                 MsgBox("Please enter search criteria.", MsgBoxStyle.Exclamation, "No search criteria selected")
                 Exit Sub
-            ElseIf comboSearch1.SelectedIndex > 0 Then
+            ElseIf comboSearch1.SelectedIndex >= 0 Then
                 ' Doubling quotes keeps the literal intact, so O'Brien becomes like '%O''Brien%'.
                 ' The match is a substring match anywhere in the field.
                 strEntitySelectCriteria = "" & comboSearch1.GetItemText(comboSearch1.SelectedItem) & " like '%" & txtSearch1.Text.Replace("'", "''") & "%' "
@@ -52,7 +52,7 @@ Partial Public Class frmAddToMethod
                     MsgBox("Please enter case/opportunity search criteria.", MsgBoxStyle.Exclamation, "No search criteria selected")
                     Exit Sub
 
-                ElseIf comboSearch2.SelectedIndex > 0 Then
+                ElseIf comboSearch2.SelectedIndex >= 0 Then
 
                     ' This is compared case-insensitively here, but the Select Case below compares
                     ' exactly. A value that is not lower-case "case" or "opportunity" gets

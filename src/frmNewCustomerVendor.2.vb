@@ -298,7 +298,7 @@ Partial Public Class frmNewCustomerVendor
         End Try
     End Sub
 
-    Private Sub chkJobOfCustomer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkJobOfCustomer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkJobOfCustomer.CheckedChanged
         Dim iContext As Integer = 10
         Dim sContextInfo As String = ""
         Try
@@ -317,7 +317,7 @@ Partial Public Class frmNewCustomerVendor
         End Try
     End Sub
 
-    Private Sub XtraTabControl1_SelectedPageChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraTab.TabPageChangedEventArgs)
+    Private Sub XtraTabControl1_SelectedPageChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraTab.TabPageChangedEventArgs) Handles XtraTabControl1.SelectedPageChanged
         Dim iContext As Integer = 10
         Dim sContextInfo As String = ""
         Try
@@ -373,7 +373,7 @@ Partial Public Class frmNewCustomerVendor
         End Try
     End Sub
 
-    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Dim iContext As Integer = 10
         Dim sContextInfo As String = ""
         Dim Context As String = ""

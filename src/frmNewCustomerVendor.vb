@@ -11,6 +11,8 @@ Partial Public Class frmNewCustomerVendor
     Public strDatabase As String
     Public strLogin As String
     Public strPassword As String
+    Public sNewEmailAddress As String
+    Public sNewName As String
 
     ''' <summary>
     ''' Pickers 1 and 2 take text-type field names, picker 3 takes datetime fields, and pickers 4

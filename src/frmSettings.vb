@@ -26,7 +26,7 @@ Friend Class frmSettings
             For index = 1 To 11
 
                 iContext = 20
-                lookupResults = GetSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, "")
+                lookupResults = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
 
                 iContext = 30
                 ' The non-blank check keeps an empty combo from matching the cleared slots.
@@ -36,9 +36,9 @@ Friend Class frmSettings
                     If (MsgBox("Are you sure you want to remove the account setting for '" & comboMainView.Text & "'?", MsgBoxStyle.OkCancel, "Are you sure?") = MsgBoxResult.Ok) Then
 
                         iContext = 50
-                        SaveSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, "")
-                        SaveSetting("MethodIntegration", "OutlookAccount", "Login" & index, "")
-                        SaveSetting("MethodIntegration", "OutlookAccount", "Pass" & index, "")
+                        SaveSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
+                        SaveSetting("JaldaVex", "OutlookAccount", "Login" & index, "")
+                        SaveSetting("JaldaVex", "OutlookAccount", "Pass" & index, "")
 
                     End If
 
@@ -80,7 +80,7 @@ Friend Class frmSettings
             comboMainView.Text = ""
 
             iContext = 20
-            currentServer = GetSetting("MethodIntegration", "CurrentOutlook", "ServerName", "")
+            currentServer = GetSetting("JaldaVex", "CurrentOutlook", "ServerName", "")
 
             iContext = 30
             ' GetSetting and SaveSetting use the Visual Basic per-user registry area, so presets
@@ -88,14 +88,14 @@ Friend Class frmSettings
             For index = 1 To 10
 
                 iContext = 40
-                OutlookServer = GetSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, "")
+                OutlookServer = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
 
                 iContext = 50
                 ' Blank slots are skipped, so gaps left by deletes do not show as entries.
                 If OutlookServer <> "" Then
-                    OutlookLogin = GetSetting("MethodIntegration", "OutlookAccount", "Login" & index, "")
+                    OutlookLogin = GetSetting("JaldaVex", "OutlookAccount", "Login" & index, "")
                     iContext = 60
-                    OutlookPass = Encryption.DecryptText(GetSetting("MethodIntegration", "OutlookAccount", "Pass" & index, ""))
+                    OutlookPass = Encryption.DecryptText(GetSetting("JaldaVex", "OutlookAccount", "Pass" & index, ""))
 
                     iContext = 70
                     comboMainView.Items.Add(OutlookServer)
@@ -180,7 +180,7 @@ Friend Class frmSettings
             For index = 1 To 11
 
                 iContext = 20
-                lookupResults = GetSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, "")
+                lookupResults = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
 
                 iContext = 30
                 ' A blank typed name never matches here, and if written to a free slot that slot
@@ -188,16 +188,16 @@ Friend Class frmSettings
                 If lookupResults.ToUpper = txtDatabase.Text.ToUpper And lookupResults.ToString <> "" Then
 
                     iContext = 40
-                    SaveSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, txtDatabase.Text)
+                    SaveSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, txtDatabase.Text)
 
                     iContext = 50
-                    SaveSetting("MethodIntegration", "OutlookAccount", "Login" & index, txtLogin.Text)
+                    SaveSetting("JaldaVex", "OutlookAccount", "Login" & index, txtLogin.Text)
 
                     iContext = 60
                     ' Only the password is encrypted; the login is stored as typed.
-                    SaveSetting("MethodIntegration", "OutlookAccount", "Pass" & index, Encryption.EncryptText(txtPassword.Text))
+                    SaveSetting("JaldaVex", "OutlookAccount", "Pass" & index, Encryption.EncryptText(txtPassword.Text))
 
-                    SaveSetting("MethodIntegration", "CurrentOutlook", "ServerName", txtDatabase.Text)
+                    SaveSetting("JaldaVex", "CurrentOutlook", "ServerName", txtDatabase.Text)
 
                     MsgBox("You can click OK to exit this screen, or continue to add additional settings.", _
                         MsgBoxStyle.Information, "Save Succesful")
@@ -215,21 +215,21 @@ Friend Class frmSettings
             For index = 1 To 10
 
                 iContext = 80
-                lookupResults = GetSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, "")
+                lookupResults = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
 
                 iContext = 90
                 If lookupResults = "" Then
 
                     iContext = 100
-                    SaveSetting("MethodIntegration", "OutlookAccount", "ServerFile" & index, txtDatabase.Text)
+                    SaveSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, txtDatabase.Text)
 
                     iContext = 110
-                    SaveSetting("MethodIntegration", "OutlookAccount", "Login" & index, txtLogin.Text)
+                    SaveSetting("JaldaVex", "OutlookAccount", "Login" & index, txtLogin.Text)
 
                     iContext = 120
-                    SaveSetting("MethodIntegration", "OutlookAccount", "Pass" & index, Encryption.EncryptText(txtPassword.Text))
+                    SaveSetting("JaldaVex", "OutlookAccount", "Pass" & index, Encryption.EncryptText(txtPassword.Text))
 
-                    SaveSetting("MethodIntegration", "CurrentOutlook", "ServerName", txtDatabase.Text)
+                    SaveSetting("JaldaVex", "CurrentOutlook", "ServerName", txtDatabase.Text)
                     ' Only new presets are added to the combo, since an updated one is already
                     ' listed.
                     comboMainView.Items.Add(txtDatabase.Text)
@@ -325,7 +325,7 @@ Friend Class frmSettings
         Try
 
 
-            SaveSetting("MethodIntegration", "CurrentOutlook", "ServerName", comboMainView.Text)
+            SaveSetting("JaldaVex", "CurrentOutlook", "ServerName", comboMainView.Text)
             Call subLoadAccountFromRegistry()
 
         Catch ex As Exception

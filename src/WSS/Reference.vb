@@ -84,7 +84,7 @@ Namespace WSS
             MyBase.New
             ' This assignment goes through the shadowing Url property, so its setter already runs
             ' here, while the explicit flag still has its default value of false.
-            Me.Url = "https://api.crmservice.example/CrmApi/service.asmx"
+            Me.Url = GetSetting("JaldaVex", "Service", "Url", "https://api.crmservice.example/CrmApi/service.asmx")
             ' A local file-system endpoint gets the Windows login's credentials automatically. The
             ' flag stays false so that a later move to a remote Url can withdraw them.
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
