@@ -34,7 +34,9 @@ Module Program
 
         Dim app As New Outlook.Application
         If folder <> "" Then
-            For Each file As String In IO.Directory.GetFiles(folder, "*.txt")
+            Dim files() As String = IO.Directory.GetFiles(folder, "*.txt")
+            Array.Sort(files)
+            For Each file As String In files
                 app.Inbox.Items.Add(ReadMail(file))
             Next
         End If
