@@ -63,8 +63,9 @@ Namespace Microsoft.Office.Interop.Outlook
 
         Friend Function SelectedMails() As List(Of MailItem)
             Dim mails As New List(Of MailItem)
-            For Each item As ListViewItem In lvMails.SelectedItems
-                mails.Add(CType(item.Tag, MailItem))
+            ' Items are read one by one, as SelectedItems stays empty while the window is not shown.
+            For Each item As ListViewItem In lvMails.Items
+                If item.Selected Then mails.Add(CType(item.Tag, MailItem))
             Next
             Return mails
         End Function
