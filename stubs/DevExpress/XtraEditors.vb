@@ -86,14 +86,34 @@ Namespace DevExpress.XtraEditors
         Public ReadOnly Property VistaTimeProperties As New ButtonEditProperties(Nothing)
     End Class
 
+    ' Paints its caption itself, centred on the face, as the suite does: Mono's button leaves the
+    ' caption out when its line is taller than the face less 8 pixels, as on a button the form scaled down.
     Public Class SimpleButton
         Inherits Button
+
+        Private _painting As Boolean
 
         Public Sub New()
             Appearance = New AppearanceObject(Sub() Appearance.ApplyTo(Me))
         End Sub
 
         Public ReadOnly Property Appearance As AppearanceObject
+
+        Public Overrides Property Text As String
+            Get
+                Return If(_painting, "", MyBase.Text)
+            End Get
+            Set(value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            _painting = True
+            MyBase.OnPaint(e)
+            _painting = False
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+        End Sub
     End Class
 
     Public Class LabelControl
