@@ -17,7 +17,7 @@ CREATE TABLE Customer (RecordID Integer PRIMARY KEY AUTOINCREMENT, FullName Varc
   PortalUserName Varchar(50), PortalPassword Varchar(50), AccountNumber Varchar(100), CreditLimit Money,
   PreferredPaymentMethod Varchar(50), JobStatus Varchar(20), JobStartDate DateTime, JobProjectedEndDate DateTime,
   JobEndDate DateTime, JobDesc Varchar(100), JobType Varchar(50), IsLeadStatusOnly Boolean, IsActive Boolean,
-  LeadSource Varchar(50));
+  LeadSource Varchar(50), Website Varchar(100), FirstContactDate DateTime);
 
 CREATE TABLE Vendor (RecordID Integer PRIMARY KEY AUTOINCREMENT, FullName Varchar(50), Name Varchar(50) NOT NULL, CompanyName Varchar(50),
   Salutation Varchar(20), FirstName Varchar(50), MiddleName Varchar(10), LastName Varchar(50),
