@@ -3,6 +3,8 @@
 -- FieldDropdown marks the fields that are dropdowns and where their values come from.
 
 CREATE TABLE Users (RecordID Integer PRIMARY KEY AUTOINCREMENT, CompanyAccount Varchar(50) NOT NULL, UserName Varchar(50) NOT NULL, Password Varchar(50) NOT NULL, IsActive Boolean NOT NULL);
+-- The tables a user may not use: the service answers them with the permission failure.
+CREATE TABLE DeniedTable (RecordID Integer PRIMARY KEY AUTOINCREMENT, UserName Varchar(50) NOT NULL, TableName Varchar(50) NOT NULL);
 CREATE TABLE FieldDropdown (TableName Varchar(50), FieldName Varchar(50), DropdownFromTable Varchar(50), DropdownDisplayField Varchar(50));
 
 CREATE TABLE Customer (RecordID Integer PRIMARY KEY AUTOINCREMENT, FullName Varchar(100), Name Varchar(50) NOT NULL, CompanyName Varchar(50),

@@ -100,6 +100,9 @@ Namespace CrmService
                         Return Failure("The Company Account, Login or Password is not valid.")
                     End If
                     If table IsNot Nothing AndAlso Fields(cn, table).Rows.Count = 0 Then Return Failure("The table '" & table & "' does not exist.")
+                    If Query(cn, "SELECT 1 FROM DeniedTable WHERE UserName = @p0 COLLATE NOCASE AND TableName = @p1 COLLATE NOCASE", login, table).Rows.Count > 0 Then
+                        Return Failure("The User account specified does not have permissions on this table.")
+                    End If
                     Return work(cn)
                 End Using
             Catch ex As Exception

@@ -166,6 +166,12 @@ Public Class AddFormTests
         Assert.That(m_oBoxes.All, [Is].EqualTo(""))
         Assert.That(GridIDs(oForm.dgv1), [Is].EqualTo({intRecordID}))
 
+        ' Denied the Entity table, that login gets the permission failure as its own message.
+        Insert("DeniedTable", {"UserName", "TableName"}, {strOtherLogin, "Entity"})
+        oForm.butSearch.PerformClick()
+        Assert.That(m_oBoxes.All, Does.StartWith("Insufficient user permission settings: The user '" & strOtherLogin & "' does not have permission to access the 'Entity' table."))
+        m_oBoxes.Texts.Clear()
+
         ' With that login switched off, the service's failure reply is shown and the grid kept.
         Call New WSS.Service().MethodAPIUpdateV2(TestSupport.Account, TestSupport.Login, TestSupport.Password, "", "Users", {"IsActive"}, {"False"}, CStr(intUser))
         oForm.butSearch.PerformClick()
