@@ -38,11 +38,6 @@ Public Class AddFormSaveTests
         Return oForm
     End Function
 
-    Private Sub DoubleClickRow(ByVal oGrid As DataGridView, ByVal intRow As Integer)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oGrid, {New DataGridViewCellEventArgs(0, intRow)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Clicks the link and gives the texts of the message boxes it showed.</summary>
     Private Function ClickLink(ByVal oLink As LinkLabel) As String
         Dim intBefore As Integer = m_oBoxes.Texts.Count
@@ -58,12 +53,6 @@ Public Class AddFormSaveTests
         Return String.Join(vbLf, m_oBoxes.Texts.Skip(intBefore))
     End Function
 
-    Private Function Insert(ByVal strTable As String, ByVal aFields() As String, ByVal aValues() As String) As Integer
-        Dim oDoc As New Xml.XmlDocument
-        oDoc.LoadXml(New SyreVik.WSS.Service().MethodAPIInsertV2(TestSupport.Account, TestSupport.Login, TestSupport.Password, "", strTable, aFields, aValues))
-        Return CInt(oDoc.GetElementsByTagName("MethodAPI")(0).Attributes("RecordID").Value)
-    End Function
-
     Private Function Rows(ByVal strTable As String, ByVal strFields As String, ByVal strEntityField As String) As DataTable
         Return TestSupport.SelectRows(strTable, strFields, strEntityField & "='" & m_strName & "'")
     End Function
@@ -77,10 +66,10 @@ Public Class AddFormSaveTests
         Call New Connect().fnSetDefaultSettingFromRegistry({"CaseStatus", "CaseOrigin"}, {"On Hold", "Phone"})
         Dim strOther As String = "Bob b" & m_strEmail
         TestSupport.AddCustomer(strOther, "b" & m_strEmail)
-        Dim intCase As Integer = Insert("Cases", {"Subject", "Entity", "CaseStatus", "ContactEmail"}, {"Broken pump", strOther, "Open", m_strEmail})
+        Dim intCase As Integer = TestSupport.Insert("Cases", {"Subject", "Entity", "CaseStatus", "ContactEmail"}, {"Broken pump", strOther, "Open", m_strEmail})
         Dim oForm As frmAddToMethod = OpenForm(1)
 
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         Assert.That(oForm.XtraTabPageCase.PageVisible, [Is].True)
         Assert.That(oForm.comboCaseStatus.Items.Cast(Of String)(), [Is].EquivalentTo({"Open", "On Hold", "Closed"}))
         Assert.That(oForm.comboCaseReason.Items.Cast(Of String)(), [Is].EquivalentTo({"Billing", "Product", "Service"}))
@@ -93,7 +82,7 @@ Public Class AddFormSaveTests
         Assert.That(oForm.txtActivityCustomerVendor.Text, [Is].EqualTo(m_strName))
 
         Assert.That(oForm.dgv2.Rows.Count, [Is].EqualTo(1))
-        DoubleClickRow(oForm.dgv2, 0)
+        TestSupport.DoubleClickRow(oForm.dgv2, 0)
         Assert.That(oForm.txtCaseNo.Text, [Is].EqualTo(CStr(intCase)))
         Assert.That(oForm.txtCaseSubject.Text, [Is].EqualTo("Broken pump"))
         Assert.That(oForm.comboCaseStatus.Text, [Is].EqualTo("Open"))
@@ -107,10 +96,10 @@ Public Class AddFormSaveTests
         Call New Connect().fnSetDefaultSettingFromRegistry({"OpportunityStage", "OpportunityLeadSource"}, {"Proposal", "Referral"})
         Dim strOther As String = "Bob b" & m_strEmail
         TestSupport.AddCustomer(strOther, "b" & m_strEmail)
-        Dim intOpportunity As Integer = Insert("Opportunity", {"Name", "Customer", "OpportunityStage", "Amount", "ProbabilityPercent"}, {"Pumps", strOther, "Prospecting", "700", "30"})
+        Dim intOpportunity As Integer = TestSupport.Insert("Opportunity", {"Name", "Customer", "OpportunityStage", "Amount", "ProbabilityPercent"}, {"Pumps", strOther, "Prospecting", "700", "30"})
         Dim oForm As frmAddToMethod = OpenForm(2)
 
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         Assert.That(oForm.XtraTabPageOpportunity.PageVisible, [Is].True)
         Assert.That(oForm.comboOpportunityCampaign.Items.Cast(Of String)(), [Is].EquivalentTo({"Spring Mailing", "Trade Show"}))
         Assert.That(oForm.comboOpportunityStage.Text, [Is].EqualTo("Proposal"))
@@ -122,7 +111,7 @@ Public Class AddFormSaveTests
         Assert.That(oForm.txtActivityCustomerVendor.Text, [Is].EqualTo(m_strName))
 
         Assert.That(oForm.dgv2.Rows.Count, [Is].EqualTo(1))
-        DoubleClickRow(oForm.dgv2, 0)
+        TestSupport.DoubleClickRow(oForm.dgv2, 0)
         Assert.That(oForm.txtOpportunityNo.Text, [Is].EqualTo(CStr(intOpportunity)))
         Assert.That(oForm.txtOpportunityName.Text, [Is].EqualTo("Pumps"))
         Assert.That(oForm.comboOpportunityStage.Text, [Is].EqualTo("Prospecting"))
@@ -137,7 +126,7 @@ Public Class AddFormSaveTests
         Dim oForm As frmAddToMethod = OpenForm(1)
         Assert.That(Save(oForm), Does.Contain("You must first double-click on the entry you want to add this Case to"))
 
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         oForm.comboCaseStatus.Text = "Open"
         oForm.comboCaseOrigin.Text = "Email"
         Assert.That(Save(oForm), Does.EndWith("The Case Subject is required"))
@@ -164,7 +153,7 @@ Public Class AddFormSaveTests
     <Test>
     Public Sub Save_NewCaseWithFollowUp_ThenTheSameCaseUpdated()
         Dim oForm As frmAddToMethod = OpenForm(1)
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         oForm.txtCaseSubject.Text = "Leak"
         oForm.comboCaseStatus.Text = "Closed"
         oForm.comboCaseOrigin.Text = "Email"
@@ -197,7 +186,7 @@ Public Class AddFormSaveTests
         Assert.That(DefaultSetting("ActivityFollowUpType"), [Is].EqualTo("Meeting"))
 
         Dim oAgain As frmAddToMethod = OpenForm(1)
-        DoubleClickRow(oAgain.dgv2, 0)
+        TestSupport.DoubleClickRow(oAgain.dgv2, 0)
         oAgain.comboCaseStatus.Text = "Open"
         oAgain.txtActivityComments.Text = "Second call"
         Assert.That(Save(oAgain), [Is].EqualTo(""))
@@ -217,7 +206,7 @@ Public Class AddFormSaveTests
     <Test>
     Public Sub Save_OpportunityExpectedRevenue_InsertedThenUpdated()
         Dim oForm As frmAddToMethod = OpenForm(2)
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         oForm.comboOpportunityStage.Text = "Proposal"
         oForm.comboOpportunityCampaign.Text = "Trade Show"
         oForm.txtOpportunityAmount.Value = 5000
@@ -241,7 +230,7 @@ Public Class AddFormSaveTests
         Assert.That(DefaultSetting("OpportunityCampaign"), [Is].EqualTo("Trade Show"))
 
         Dim oAgain As frmAddToMethod = OpenForm(2)
-        DoubleClickRow(oAgain.dgv2, 0)
+        TestSupport.DoubleClickRow(oAgain.dgv2, 0)
         oAgain.txtOpportunityAmount.Value = 8000
         Assert.That(Save(oAgain), [Is].EqualTo(""))
         oRows = Rows("Opportunity", "RecordID,Amount,ExpectedRevenue", "Customer")
@@ -251,28 +240,28 @@ Public Class AddFormSaveTests
 
     <Test>
     Public Sub ViewInBrowser_AddressFromServiceOrSaysThereIsNoRecord()
-        Dim intCase As Integer = Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Leak", m_strName, m_strEmail})
+        Dim intCase As Integer = TestSupport.Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Leak", m_strName, m_strEmail})
         Dim oForm As frmAddToMethod = OpenForm(1)
         Assert.That(ClickLink(oForm.lblActivityViewInBrowser), Does.EndWith("Only Customers and Vendors are setup to be viewed in a browser."))
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         Assert.That(ClickLink(oForm.lblCaseViewInBrowser), Does.EndWith("This is only available to existing cases."))
 
         ' The service's address reached Process.Start, which Mono cannot do (see NOTES.md).
         Dim strOpened As String = "Error from subLoadCombo: iContext=160" & vbCrLf & "sContextInfo=" & vbCrLf & "Cannot find the specified file"
         Assert.That(ClickLink(oForm.lblActivityViewInBrowser), [Is].EqualTo(strOpened))
-        DoubleClickRow(oForm.dgv2, 0)
+        TestSupport.DoubleClickRow(oForm.dgv2, 0)
         Assert.That(oForm.txtCaseNo.Text, [Is].EqualTo(CStr(intCase)))
         Assert.That(ClickLink(oForm.lblCaseViewInBrowser), [Is].EqualTo(strOpened))
 
         oForm.radAddActivityFor.SelectedIndex = 2
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         Assert.That(ClickLink(oForm.lblOpportunityViewInBrowser), Does.EndWith("This is only available to existing opportunities."))
     End Sub
 
     <Test>
     Public Sub SettingsButton_ReloadsAccounts_CancelCloses()
         Dim oForm As frmAddToMethod = OpenForm(0)
-        DoubleClickRow(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         oForm.comboActivityType.Text = "Email"
         Dim blnShown As Boolean = False
         m_oBoxes.OtherForm = Sub(oDialog As Form)

@@ -69,7 +69,7 @@ Public Class AddFormTests
         TestSupport.UseAccount()
         Dim strName As String = TestSupport.Unique("Cleo")
         Dim strCompany As String = TestSupport.Unique("Firm")
-        Dim intRecordID As Integer = Insert("Customer", {"Name", "CompanyName", "IsActive"}, {strName, strCompany, "True"})
+        Dim intRecordID As Integer = TestSupport.Insert("Customer", {"Name", "CompanyName", "IsActive"}, {strName, strCompany, "True"})
         Dim oMail = TestSupport.NewMail(TestSupport.Unique("nobody") & "@example.test")
         Dim oForm As frmAddToMethod = TestSupport.OpenAddForm(TestSupport.StartOutlook(oMail), oMail)
         Assert.That(oForm.dgv1.Rows.Count, [Is].EqualTo(0))
@@ -104,9 +104,9 @@ Public Class AddFormTests
         Dim strEmail As String = TestSupport.Unique("dora") & "@example.test"
         Dim strName As String = "Dora " & strEmail
         TestSupport.AddCustomer(strName, strEmail)
-        Dim intCase As Integer = Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Printer", strName, strEmail})
-        Dim intCase2 As Integer = Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Toner", strName, strEmail})
-        Dim intOppt As Integer = Insert("Opportunity", {"Name", "Customer"}, {"Deal", strName})
+        Dim intCase As Integer = TestSupport.Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Printer", strName, strEmail})
+        Dim intCase2 As Integer = TestSupport.Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Toner", strName, strEmail})
+        Dim intOppt As Integer = TestSupport.Insert("Opportunity", {"Name", "Customer"}, {"Deal", strName})
         Dim oMail = TestSupport.NewMail(strEmail)
         Dim oForm As frmAddToMethod = TestSupport.OpenAddForm(TestSupport.StartOutlook(oMail), oMail)
         Assert.That(oForm.txtSearch2.Enabled, [Is].False)
@@ -149,7 +149,7 @@ Public Class AddFormTests
     Public Sub CompanyAccount_ChosenOneBecomesCurrentAndItsLoginIsUsed()
         TestSupport.UseAccount()
         Dim strOtherLogin As String = TestSupport.Unique("olga")
-        Dim intUser As Integer = Insert("Users", {"CompanyAccount", "UserName", "Password", "IsActive"}, {"otherco", strOtherLogin, "pw2", "True"})
+        Dim intUser As Integer = TestSupport.Insert("Users", {"CompanyAccount", "UserName", "Password", "IsActive"}, {"otherco", strOtherLogin, "pw2", "True"})
         SaveSetting("JaldaVex", "OutlookAccount", "ServerFile2", "otherco")
         SaveSetting("JaldaVex", "OutlookAccount", "Login2", strOtherLogin)
         SaveSetting("JaldaVex", "OutlookAccount", "Pass2", Encryption.EncryptText("pw2"))
@@ -167,7 +167,7 @@ Public Class AddFormTests
         Assert.That(GridIDs(oForm.dgv1), [Is].EqualTo({intRecordID}))
 
         ' Denied the Entity table, that login gets the permission failure as its own message.
-        Insert("DeniedTable", {"UserName", "TableName"}, {strOtherLogin, "Entity"})
+        TestSupport.Insert("DeniedTable", {"UserName", "TableName"}, {strOtherLogin, "Entity"})
         oForm.butSearch.PerformClick()
         Assert.That(m_oBoxes.All, Does.StartWith("Insufficient user permission settings: The user '" & strOtherLogin & "' does not have permission to access the 'Entity' table."))
         m_oBoxes.Texts.Clear()
@@ -190,13 +190,13 @@ Public Class AddFormTests
         TestSupport.UseAccount()
         Call New Connect().fnSetDefaultSettingFromRegistry({"ActivityType", "ActivityStatus", "ActivityPriority"}, {"Meeting", "In Progress", "High"})
         Dim strInactive As String = TestSupport.Unique("gone")
-        Insert("Users", {"CompanyAccount", "UserName", "Password", "IsActive"}, {"democo", strInactive, "x", "False"})
+        TestSupport.Insert("Users", {"CompanyAccount", "UserName", "Password", "IsActive"}, {"democo", strInactive, "x", "False"})
         Dim strEmail As String = TestSupport.Unique("fay") & "@example.test"
         Dim strName As String = "Fay " & strEmail
         TestSupport.AddCustomer(strName, strEmail)
         Dim oMail = TestSupport.NewMail(strEmail, "Please call me back.")
         Dim oForm As frmAddToMethod = TestSupport.OpenAddForm(TestSupport.StartOutlook(oMail), oMail)
-        DoubleClick(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
 
         Assert.That(m_oBoxes.All, [Is].EqualTo(""))
         Assert.That(oForm.XtraTabPageActivityDetails.PageVisible, [Is].True)
@@ -271,16 +271,8 @@ Public Class AddFormTests
         TestSupport.AddCustomer("Gus " & strEmail, strEmail)
         Dim oMail = TestSupport.NewMail(strEmail, strBody)
         Dim oForm As frmAddToMethod = TestSupport.OpenAddForm(TestSupport.StartOutlook(oMail), oMail)
-        DoubleClick(oForm.dgv1, 0)
+        TestSupport.DoubleClickRow(oForm.dgv1, 0)
         Return oForm
-    End Function
-
-    ''' <summary>Inserts a record through the add-in's own SOAP client and returns its RecordID.</summary>
-    Private Function Insert(ByVal strTable As String, ByVal aFields() As String, ByVal aValues() As String) As Integer
-        Dim strReply As String = New WSS.Service().MethodAPIInsertV2(TestSupport.Account, TestSupport.Login, TestSupport.Password, "", strTable, aFields, aValues)
-        Dim oDoc As New Xml.XmlDocument
-        oDoc.LoadXml(strReply)
-        Return CInt(oDoc.GetElementsByTagName("MethodAPI")(0).Attributes("RecordID").Value)
     End Function
 
     Private Function GridIDs(ByVal oGrid As DataGridView) As Integer()
@@ -290,9 +282,5 @@ Public Class AddFormTests
     ''' <summary>Raises a control's protected On... method, as the user's click does.</summary>
     Private Sub Raise(ByVal oControl As Control, ByVal strMethod As String, ByVal oArgs As EventArgs)
         oControl.GetType().GetMethod(strMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(oControl, {oArgs})
-    End Sub
-
-    Private Sub DoubleClick(ByVal oGrid As DataGridView, ByVal intRow As Integer)
-        Raise(oGrid, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, intRow))
     End Sub
 End Class

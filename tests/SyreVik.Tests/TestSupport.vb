@@ -35,12 +35,15 @@ Public Module TestSupport
         Return strPrefix & Guid.NewGuid().ToString("N").Substring(0, 8)
     End Function
 
-    ''' <summary>Inserts a customer through the add-in's own SOAP client and returns its RecordID.</summary>
-    Public Function AddCustomer(ByVal strName As String, ByVal strEmail As String) As Integer
-        Dim strReply As String = New SyreVik.WSS.Service().MethodAPIInsertV2(Account, Login, Password, "", "Customer", {"Name", "Email", "Contact", "Phone", "IsActive"}, {strName, strEmail, "Contact " & strName, "555-0100", "True"})
+    ''' <summary>Inserts a record through the add-in's own SOAP client and returns its RecordID.</summary>
+    Public Function Insert(ByVal strTable As String, ByVal aFields() As String, ByVal aValues() As String) As Integer
         Dim oDoc As New Xml.XmlDocument
-        oDoc.LoadXml(strReply)
+        oDoc.LoadXml(New SyreVik.WSS.Service().MethodAPIInsertV2(Account, Login, Password, "", strTable, aFields, aValues))
         Return CInt(oDoc.GetElementsByTagName("MethodAPI")(0).Attributes("RecordID").Value)
+    End Function
+
+    Public Function AddCustomer(ByVal strName As String, ByVal strEmail As String) As Integer
+        Return Insert("Customer", {"Name", "Email", "Contact", "Phone", "IsActive"}, {strName, strEmail, "Contact " & strName, "555-0100", "True"})
     End Function
 
     ''' <summary>Selects rows through the add-in's own SOAP client.</summary>
@@ -95,6 +98,12 @@ Public Module TestSupport
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of SyreVik.frmAddToMethod)().LastOrDefault()
     End Function
+
+    ''' <summary>Raises the grid's CellDoubleClick for a row, as the user's double-click does.</summary>
+    Public Sub DoubleClickRow(ByVal oGrid As DataGridView, ByVal intRow As Integer)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oGrid, {New DataGridViewCellEventArgs(0, intRow)})
+        Application.DoEvents()
+    End Sub
 
     Public Sub CloseForms()
         For Each oForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
