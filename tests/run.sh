@@ -9,7 +9,7 @@ dotnet build SyreVik.sln
 home=$(mktemp -d)
 bash stubs/CrmService/serve.sh "$port" > "$home/service.log" 2>&1 &
 service=$!
-trap 'kill $service 2>/dev/null || true; pkill -f "CrmHost.exe $port" 2>/dev/null || true' EXIT
+trap 'kill $service 2>/dev/null || true' EXIT
 for i in $(seq 1 120); do
   curl -s -o /dev/null "$CRM_SERVICE_URL" && break
   sleep 1
