@@ -65,7 +65,7 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
 
             ' Only the presence of a value named WriteDiagnostics is tested, so its data, even 0
             ' or empty, does not matter.
-            If System.Array.BinarySearch(aValues, "WriteDiagnostics") < 0 Then   'Not Found
+            If System.Array.IndexOf(aValues, "WriteDiagnostics") < 0 Then   'Not Found
                 m_blnWriteDiagnostics = False
             Else
                 m_blnWriteDiagnostics = True

@@ -134,7 +134,7 @@ Partial Public Class frmAddToMethod
 
             ' Customer goes last and has no trailing separator. To add a field after it, add the
             ' separator here and leave it off the new last pair.
-            strValueList = strValueList & txtActivityCustomerVendor.Text
+            strValueList = strValueList & Replace(txtActivityCustomerVendor.Text, strInsertFieldSeparator, "")
             strFieldList = strFieldList & "Customer"
 
 
@@ -364,7 +364,7 @@ Partial Public Class frmAddToMethod
             ' activity assignee. It is appended after strCasePreviousComments, so Description
             ' holds the whole thread with the newest entry last.
             strComments = "<p><b>" & Now.ToString("yyyy-MM-dd HH:mm:ss") & ",&nbsp;" & comboActivityAssignedTo.Text & "&nbsp;(staff)&nbsp;wrote:</b></p>" & "<p>" & strComments & "</p>"
-            strValueList = strValueList & strCasePreviousComments & strComments & strInsertFieldSeparator
+            strValueList = strValueList & Replace(strCasePreviousComments & strComments, strInsertFieldSeparator, "") & strInsertFieldSeparator
             strFieldList = strFieldList & "Description" & strInsertFieldSeparator
 
 

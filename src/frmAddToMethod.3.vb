@@ -38,6 +38,7 @@ Partial Public Class frmAddToMethod
                 If comboCompanyAccount.Items.Count = 0 Then
                     oSettings = New frmSettings
                     oSettings.ShowDialog()
+                    oSettings.Dispose()
                     ' Reloads after the modal dialog closes, so any change made there shows up
                     ' before the search.
                     Call subLoadAccountFromRegistry()

@@ -364,6 +364,7 @@ Partial Public Class frmAddToMethod
         frmSettingsInstance = New frmSettings()
         Try
             frmSettingsInstance.ShowDialog()
+            frmSettingsInstance.Dispose()
             ' The accounts are reloaded after the dialog closes, so changes made in Settings show
             ' up here.
             subLoadAccountFromRegistry()

@@ -110,7 +110,7 @@ Partial Public Class frmAddToMethod
                         Case "CloseDate"
                             iContext = 260
                             ' Dates come from the server in UTC and are shown in local time.
-                            dtOpportunityCloseDate.Text = fnReturnLocalTimeFromServerUTC((Node.InnerText))
+                            If Node.InnerText <> "" Then dtOpportunityCloseDate.Text = fnReturnLocalTimeFromServerUTC((Node.InnerText))
                         Case "CreatedDate"
                             strCreatedDate = Node.InnerText
                         Case "CreatedBy"
@@ -199,7 +199,7 @@ Partial Public Class frmAddToMethod
                     EntityRecordID = MessageDR("RecordID").ToString
                     strFullName = MessageDR("FullName").ToString
                     strPhone = MessageDR("Phone").ToString
-                    strContact = MessageDR("Contact")
+                    strContact = MessageDR("Contact").ToString
                     strEntityType = MessageDR("EntityType").ToString
                 Next MessageDR
             Else

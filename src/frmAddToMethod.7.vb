@@ -106,7 +106,7 @@ Partial Public Class frmAddToMethod
                         Case "CaseReason" : comboCaseReason.Text = oXMLNode.InnerText
                         Case "CaseStatus" : comboCaseStatus.Text = oXMLNode.InnerText
                         Case "CaseType" : comboCaseType.Text = oXMLNode.InnerText
-                        Case "ClosedDate" : dtCaseCloseDate.Text = CStr(fnReturnLocalTimeFromServerUTC(oXMLNode.InnerText))
+                        Case "ClosedDate" : If oXMLNode.InnerText <> "" Then dtCaseCloseDate.Text = CStr(fnReturnLocalTimeFromServerUTC(oXMLNode.InnerText))
                         Case "ContactEmail" : txtCaseContactEmail.Text = oXMLNode.InnerText
                         Case "ContactName" : txtCaseContactName.Text = oXMLNode.InnerText
                         Case "ContactPhone" : txtCaseContactPhone.Text = oXMLNode.InnerText
@@ -172,7 +172,7 @@ Partial Public Class frmAddToMethod
                     EntityRecordID = oDsDestRow("RecordID").ToString
                     strFullName = oDsDestRow("FullName").ToString
                     strPhone = oDsDestRow("Phone").ToString
-                    strContact = oDsDestRow("Contact")
+                    strContact = oDsDestRow("Contact").ToString
                     strEntityType = oDsDestRow("EntityType").ToString
                 Next
 
@@ -218,9 +218,9 @@ Partial Public Class frmAddToMethod
 
             iContext = 620
             If intExistingCaseNumber <> -1 Then
-                XtraTabControl1.SelectedTabPageIndex = 3 'this is the case tab page
+                XtraTabControl1.SelectedTabPageIndex = 3 'this is the activity tab page
             Else
-                XtraTabControl1.SelectedTabPageIndex = 1  'this is the activity tab page
+                XtraTabControl1.SelectedTabPageIndex = 1  'this is the case tab page
             End If
 
             Me.Cursor = Cursors.Default
@@ -239,6 +239,8 @@ Partial Public Class frmAddToMethod
             If iPosition < 1 Then
                 iPosition = InStrRev(sDateContainingUTC, "-", , vbTextCompare)
             End If
+            ' A "-" before the time belongs to the date, so a text without an offset is read whole.
+            If iPosition <= InStr(sDateContainingUTC, ":") Then iPosition = Len(sDateContainingUTC) + 1
             sDateContainingUTC = Strings.Left(sDateContainingUTC, iPosition - 1)
             fnReturnLocalTimeFromServerUTC = CType(sDateContainingUTC, Date).ToLocalTime
         Catch ex As Exception

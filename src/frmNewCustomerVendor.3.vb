@@ -48,7 +48,7 @@ Partial Public Class frmNewCustomerVendor
             ' data validation
             '
 
-            If txtCustomerName.Text = "" Then
+            If txtCustomerName.Text.Trim = "" Then
                 MsgBox("The Customer Name is required")
                 Return False
             End If

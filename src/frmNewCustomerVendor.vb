@@ -378,6 +378,7 @@ Partial Public Class frmNewCustomerVendor
             ' The first record whose FieldName matches MyCombo's text stops the search.
             For iCount As Integer = 0 To objXmlNodeList.Count - 1
                 iContext = 130
+                sFieldName = "" : sDropDownDisplayField = "" : sDropDownTable = ""
                 For Each objXmlNode In objXmlNodeList.Item(iCount).ChildNodes()
 
                     iContext = 140
@@ -399,8 +400,8 @@ Partial Public Class frmNewCustomerVendor
             Next
 
             ' The source table and display column come from the matched record's dropdown
-            ' metadata.
-            subLoadCombo(MyComboValue, sDropDownTable, sDropDownDisplayField, "")
+            ' metadata; with no match, or no metadata, the value picker stays empty.
+            If sFieldName.ToUpper = MyCombo.Text.ToUpper And sDropDownTable <> "" Then subLoadCombo(MyComboValue, sDropDownTable, sDropDownDisplayField, "")
 
             iContext = 160
             objXmlNodeList = Nothing

@@ -177,14 +177,17 @@ Friend Class frmSettings
         Try
 
             iContext = 10
+            If txtDatabase.Text.Trim = "" Then
+                MsgBox("The Company Account is required")
+                Exit Sub
+            End If
             For index = 1 To 11
 
                 iContext = 20
                 lookupResults = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, "")
 
                 iContext = 30
-                ' A blank typed name never matches here, and if written to a free slot that slot
-                ' still reads as blank, so it stays free and unlisted.
+                ' A blank typed name is refused above, so only a filled slot can match here.
                 If lookupResults.ToUpper = txtDatabase.Text.ToUpper And lookupResults.ToString <> "" Then
 
                     iContext = 40

@@ -88,6 +88,18 @@ Public Class AddFormSaveTests
         Assert.That(oForm.comboCaseStatus.Text, [Is].EqualTo("Open"))
         Assert.That(oForm.txtActivityCustomerVendor.Text, [Is].EqualTo(strOther))
         Assert.That(oForm.txtActivityContactName.Text, [Is].EqualTo("Contact " & strOther))
+
+        ' A customer with no contact stored loads with its case all the same.
+        Dim strNoContact As String = "Cid c" & m_strEmail
+        TestSupport.Insert("Customer", {"Name", "Email", "IsActive"}, {strNoContact, "c" & m_strEmail, "True"})
+        Dim intNoContactCase As Integer = TestSupport.Insert("Cases", {"Subject", "Entity", "ContactEmail"}, {"Noisy pump", strNoContact, m_strEmail})
+        Dim oAgain As frmAddToMethod = OpenForm(1)
+        TestSupport.DoubleClickRow(oAgain.dgv2, 1)
+        Assert.That(oAgain.txtCaseNo.Text, [Is].EqualTo(CStr(intNoContactCase)))
+        Assert.That(oAgain.txtActivityCustomerVendor.Text, [Is].EqualTo(strNoContact))
+        Assert.That(oAgain.txtActivityContactName.Text, [Is].EqualTo(""))
+        ' A date that the server sends without an offset is read whole.
+        Assert.That(oAgain.fnReturnLocalTimeFromServerUTC("2024-03-07T08:05:00"), [Is].EqualTo(New Date(2024, 3, 7, 8, 5, 0, DateTimeKind.Utc).ToLocalTime()))
         Assert.That(m_oBoxes.All, [Is].EqualTo(""))
     End Sub
 
@@ -118,6 +130,16 @@ Public Class AddFormSaveTests
         Assert.That(CDec(oForm.txtOpportunityProbabilityPercent.Text), [Is].EqualTo(30))
         Assert.That(oForm.txtActivityCustomerVendor.Text, [Is].EqualTo(strOther))
         Assert.That(oForm.txtActivityContactName.Text, [Is].EqualTo("Contact " & strOther))
+
+        ' A customer with no contact stored loads with its opportunity all the same.
+        Dim strNoContact As String = "Cid c" & m_strEmail
+        TestSupport.Insert("Customer", {"Name", "Email", "IsActive"}, {strNoContact, "c" & m_strEmail, "True"})
+        Dim intNoContactOpportunity As Integer = TestSupport.Insert("Opportunity", {"Name", "Customer"}, {"Valves", strNoContact})
+        Dim oAgain As frmAddToMethod = OpenForm(2)
+        TestSupport.DoubleClickRow(oAgain.dgv2, 1)
+        Assert.That(oAgain.txtOpportunityNo.Text, [Is].EqualTo(CStr(intNoContactOpportunity)))
+        Assert.That(oAgain.txtActivityCustomerVendor.Text, [Is].EqualTo(strNoContact))
+        Assert.That(oAgain.txtActivityContactName.Text, [Is].EqualTo(""))
         Assert.That(m_oBoxes.All, [Is].EqualTo(""))
     End Sub
 
@@ -188,7 +210,8 @@ Public Class AddFormSaveTests
         Dim oAgain As frmAddToMethod = OpenForm(1)
         TestSupport.DoubleClickRow(oAgain.dgv2, 0)
         oAgain.comboCaseStatus.Text = "Open"
-        oAgain.txtActivityComments.Text = "Second call"
+        ' The separator typed in a comment is dropped, so every later value keeps its field.
+        oAgain.txtActivityComments.Text = "Second ^call"
         Assert.That(Save(oAgain), [Is].EqualTo(""))
 
         oCases = Rows("Cases", "RecordID,CaseStatus,Description", "Entity")
