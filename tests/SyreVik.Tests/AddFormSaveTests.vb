@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports SyreVik
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
-''' <summary>J16-J20: the Add form's case and opportunity pages, saving, View in browser, Settings and Cancel.</summary>
+''' <summary>The Add form's case and opportunity pages, saving, View in browser, Settings and Cancel.</summary>
 <TestFixture>
 Public Class AddFormSaveTests
     Private m_oBoxes As MessageBoxes

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports SyreVik
 
-''' <summary>J9-J15: the Add form's open, search, layout, account switch, pick, message text and follow-up.</summary>
+''' <summary>The Add form's open, search, layout, account switch, pick, message text and follow-up.</summary>
 <TestFixture>
 Public Class AddFormTests
     Private m_oBoxes As MessageBoxes

@@ -2,7 +2,7 @@ Imports Microsoft.Office.Core
 Imports SyreVik
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
-''' <summary>J1-J6: the add-in as Outlook loads it, its toolbar and its shutdown.</summary>
+''' <summary>The add-in as Outlook loads it, its toolbar and its shutdown.</summary>
 <TestFixture>
 Public Class ConnectTests
     Private m_oBoxes As MessageBoxes

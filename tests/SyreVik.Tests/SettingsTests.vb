@@ -1,6 +1,6 @@
 Imports SyreVik
 
-''' <summary>J7 and J8: the Settings dialog's account presets and its Defaults tab.</summary>
+''' <summary>The Settings dialog's account presets and its Defaults tab.</summary>
 <TestFixture>
 Public Class SettingsTests
     Private m_oBoxes As MessageBoxes
