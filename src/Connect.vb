@@ -48,16 +48,13 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
     Private Sub OnConnection(ByVal application As Object, ByVal connectMode As Extensibility.ext_ConnectMode, ByVal addInInst As Object, ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnConnection
         Try
             Dim objType As Type
-            Dim oAppRoot As Object
             Dim strProgID As String
             Dim oRegOutlook As Microsoft.Win32.RegistryKey
             Dim strKeyName As String
             Dim oOutlookApp As Outlook.Application
 
             objType = addInInst.GetType()
-            oAppRoot = objType.InvokeMember("ProgID", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, addInInst, Nothing)
-
-            strProgID = CType(oAppRoot, String)
+            strProgID = CType(objType.InvokeMember("ProgID", BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.GetField Or BindingFlags.GetProperty, Nothing, addInInst, Nothing), String)
             strKeyName = "Software\Microsoft\Office\Outlook\Addins\" & strProgID
             oRegOutlook = Registry.CurrentUser.OpenSubKey(strKeyName)
             Dim aValues As Array
@@ -84,7 +81,7 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
 
             ' Exposing this instance through COMAddIns(ProgID).Object lets other code reach the
             ' running add-in.
-            oOutlookApp.COMAddIns.Item(strProgID.ToString).Object = Me
+            oOutlookApp.COMAddIns.Item(strProgID).Object = Me
 
             InitHandler(oOutlookApp, strProgID)
 
@@ -384,7 +381,6 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
     Private Sub cbbAddToMethod_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles cbbAddToMethod.Click
         Dim intCount As Integer
         Dim frmMailItem As frmAddToMethod
-        Dim oRegOutlook As Microsoft.Win32.RegistryKey
         Dim intWhere As Integer
 
         ' intWhere marks how far the handler got. It is shown in the error caption to find the
@@ -428,7 +424,7 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
                     ' match it exactly, including case.
                     If strSenderAddress = "" Then
                         intWhere = 90
-                        strSenderAddress = CType(objMailItem.SenderEmailAddress.ToString, String)
+                        strSenderAddress = objMailItem.SenderEmailAddress.ToString
                     Else
                         intWhere = 100
                         If Not strSenderAddress = objMailItem.SenderEmailAddress.ToString Then
@@ -439,14 +435,12 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
                 Next
             End If
             intWhere = 110
-            Dim strSenderName As String
             Dim strSenderDomain As String
             strSenderDomain = ""
 
             intCount = 0
             Dim intSlash As Integer
 
-            strSenderName = ""
             For Each objMailItem In m_olExplorer.Selection
                 intWhere = 120
                 ' The form's arrays are filled from index 1.
@@ -469,8 +463,6 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
                 frmMailItem.strImportance(intCount) = objMailItem.Importance.ToString
                 intWhere = 190
                 frmMailItem.strReceivedTime(intCount) = objMailItem.ReceivedTime
-                intWhere = 200
-
                 intWhere = 210
                 intSlash = -1
                 Dim strSender As String = ""
@@ -525,20 +517,16 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
             frmMailItem.Show()
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error on cbbAddToMethod_Click: Context=" & CType(intWhere, String))
-        Finally
-            If Not oRegOutlook Is Nothing Then
-                oRegOutlook.Close()
-            End If
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error on cbbAddToMethod_Click: Context=" & intWhere)
         End Try
     End Sub
 
-    Private Sub cbbAbout_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles cbbSetup.Click
-        Dim frmPassword As SyreVik.frmSettings
-        frmPassword = New SyreVik.frmSettings
+    Private Sub cbbSetup_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles cbbSetup.Click
+        Dim frmSettingsInstance As SyreVik.frmSettings
+        frmSettingsInstance = New SyreVik.frmSettings
 
         On Error Resume Next
-        frmPassword.Show()
+        frmSettingsInstance.Show()
     End Sub
 
     ''' <summary>
@@ -547,18 +535,18 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
     ''' server.
     ''' </summary>
     Public Function fnSetDefaultSettingFromRegistry(ByVal sSettingname() As String, ByVal sSettingvalue() As String) As String
-        Dim iLoc As Integer
-        iLoc = 0
+        Dim iContext As Integer
+        iContext = 0
         Dim sContextInfo As String = ""
 
         Dim sSettings As String
-        Dim iLoc2 As Integer
+        Dim iSlot As Integer
 
         sSettings = ""
         Dim sAllSettings As String = ""
-        iLoc2 = -1
+        iSlot = -1
         Try
-            sAllSettings = fnGetDefaultSettingFromRegistry("", True, iLoc2)
+            sAllSettings = fnGetDefaultSettingFromRegistry("", True, iSlot)
 
             ' "notfound" comes back here only when the read itself failed.
             If sAllSettings = "notfound" Then
@@ -572,34 +560,34 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
                 ' found by the same search as the rest.
                 sSettings = "Default Settings" & vbCrLf
             End If
-            Dim iLoc3 As Integer
-            Dim iLoc4 As Integer
-            iLoc3 = 0
-            iLoc4 = 0
+            Dim iEntryStart As Integer
+            Dim iEntryEnd As Integer
+            iEntryStart = 0
+            iEntryEnd = 0
             For intRow As Integer = LBound(sSettingname) To UBound(sSettingname)
                 ' An existing entry is removed and then appended again, matching the name without
                 ' regard to case. For "Default Settings"+CRLF+"A:1"+CRLF+"B:2"+CRLF, updating A
-                ' gives iLoc3=17 and iLoc4=22. Left(17) joined to Right(6) leaves "Default
-                ' Settings"+CRLF+"B:2"+CRLF, and then "A:new" is added.
-                iLoc3 = InStr(sSettings, vbCrLf & sSettingname(intRow) & ":", CompareMethod.Text)
-                iLoc4 = iLoc3 + Len(vbCrLf & sSettingname(intRow) & ":")
-                If iLoc3 > 0 Then
-                    iLoc4 = InStr(iLoc4, sSettings, vbCrLf, CompareMethod.Text)
+                ' gives iEntryStart=17 and iEntryEnd=22. Left(17) joined to Right(6) leaves
+                ' "Default Settings"+CRLF+"B:2"+CRLF, and then "A:new" is added.
+                iEntryStart = InStr(sSettings, vbCrLf & sSettingname(intRow) & ":", CompareMethod.Text)
+                iEntryEnd = iEntryStart + Len(vbCrLf & sSettingname(intRow) & ":")
+                If iEntryStart > 0 Then
+                    iEntryEnd = InStr(iEntryEnd, sSettings, vbCrLf, CompareMethod.Text)
                     ' An entry with no trailing vbCrLf is not removed, so a second copy is
                     ' appended.
-                    If iLoc4 > 0 Then
-                        sSettings = Left(sSettings, iLoc3) & Right(sSettings, Len(Right(sSettings, Len(sSettings) - iLoc4)))
+                    If iEntryEnd > 0 Then
+                        sSettings = Left(sSettings, iEntryStart) & Right(sSettings, Len(sSettings) - iEntryEnd)
                     End If
                 End If
                 sSettings = sSettings & sSettingname(intRow) & ":" & sSettingvalue(intRow) & vbCrLf
 
                 ' The string is saved after each name, so earlier names are already written if a
                 ' later one fails.
-                SaveSetting("JaldaVex", "OutlookAccount", "Defaults" & iLoc2, sSettings)
+                SaveSetting("JaldaVex", "OutlookAccount", "Defaults" & iSlot, sSettings)
             Next
             fnSetDefaultSettingFromRegistry = "Success"
         Catch ex As Exception
-            MsgBox("iContext=" & iLoc & vbCrLf & "sContextInfo=" & sContextInfo & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error from fnGetDefaultSettingFromRegistry")
+            MsgBox("iContext=" & iContext & vbCrLf & "sContextInfo=" & sContextInfo & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error from fnGetDefaultSettingFromRegistry")
             fnSetDefaultSettingFromRegistry = ex.Message
         End Try
 
@@ -608,32 +596,23 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
     ''' <summary>
     ''' Server slots ServerFile1 to ServerFile10 are scanned. The first one equal to
     ''' CurrentOutlook\ServerName, ignoring case, supplies the defaults, and its number is returned
-    ''' in iLoc. With no match, blnGetAll returns "" and a named lookup returns "notfound".
+    ''' in iSlot. With no match, blnGetAll returns "" and a named lookup returns "notfound".
     ''' </summary>
-    Public Function fnGetDefaultSettingFromRegistry(ByVal sSettingname As String, ByVal blnGetAll As Boolean, Optional ByRef iLoc As Integer = 0) As String
+    Public Function fnGetDefaultSettingFromRegistry(ByVal sSettingname As String, ByVal blnGetAll As Boolean, Optional ByRef iSlot As Integer = 0) As String
         'returns notfound if nothing found
-        Dim sSettings As String = ""
         Dim sOutlookServerName As String = ""
         Dim sServerFile As String = ""
         Dim sMethodDefaults As String = ""
 
-        Dim iLoc2 As Integer = 0
-        Dim sWhere As String = ""
         Try
-            iLoc2 = 10
-            iLoc2 = 20
             sOutlookServerName = GetSetting("JaldaVex", "CurrentOutlook", "ServerName", "")
 
-            iLoc2 = 30
             For intLoc As Integer = 1 To 10
-                iLoc2 = 40
                 sServerFile = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & intLoc, "")
                 If Not sServerFile = "" Then
-                    iLoc2 = 50
-                    iLoc2 = 80
                     If sServerFile.ToUpper = sOutlookServerName.ToUpper Then
                         sMethodDefaults = GetSetting("JaldaVex", "OutlookAccount", "Defaults" & intLoc, "")
-                        iLoc = intLoc
+                        iSlot = intLoc
                         Exit For
                     End If
                 End If
@@ -644,16 +623,16 @@ Public Class Connect : Implements Extensibility.IDTExtensibility2
                 Exit Function
             End If
 
-            Dim iLoc3 As Integer = 0
-            Dim iLoc4 As Integer = 0
-            iLoc3 = InStr(sMethodDefaults, vbCrLf & sSettingname & ":", CompareMethod.Text)
-            If iLoc3 > 0 Then
-                iLoc3 = iLoc3 + Len(vbCrLf & sSettingname & ":")
-                iLoc4 = InStr(iLoc3, sMethodDefaults, vbCrLf, CompareMethod.Text)
-                If iLoc4 > 0 Then
+            Dim iValueStart As Integer = 0
+            Dim iValueEnd As Integer = 0
+            iValueStart = InStr(sMethodDefaults, vbCrLf & sSettingname & ":", CompareMethod.Text)
+            If iValueStart > 0 Then
+                iValueStart = iValueStart + Len(vbCrLf & sSettingname & ":")
+                iValueEnd = InStr(iValueStart, sMethodDefaults, vbCrLf, CompareMethod.Text)
+                If iValueEnd > 0 Then
                     ' The value runs from after "name:" up to the next vbCrLf, so it cannot itself
                     ' hold a line break.
-                    fnGetDefaultSettingFromRegistry = Mid(sMethodDefaults, iLoc3, iLoc4 - iLoc3)
+                    fnGetDefaultSettingFromRegistry = Mid(sMethodDefaults, iValueStart, iValueEnd - iValueStart)
                     Exit Function
                 Else
                     fnGetDefaultSettingFromRegistry = "notfound"
