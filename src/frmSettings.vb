@@ -1,6 +1,6 @@
 Friend Class frmSettings
 
-    Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 
         subLoadAccountFromRegistry()
@@ -62,11 +62,8 @@ Friend Class frmSettings
         Dim sContextInfo As String = ""
         Dim currentServer As String = ""
         Dim OutlookLogin, OutlookPass, OutlookServer As String
-        Dim oregKey As Microsoft.Win32.RegistryKey
         Dim iContext As Integer = 0
         Dim index As Integer
-
-        Dim sMake As String = ""
 
         OutlookServer = ""
         currentServer = ""
@@ -116,42 +113,42 @@ Friend Class frmSettings
             ' Sorting is set after the adds, so later adds from butSave are also placed in order.
             comboMainView.Sorted = True
 
-            Dim CRMLookup As New Connect
+            Dim clsConnect As New Connect
             Dim TempValue As String = ""
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("OutlookExchangeDomain", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("OutlookExchangeDomain", False, 0)
             ' "notfound" means no stored value, and the designer default text stays in the box.
             If TempValue <> "notfound" Then
                 txtInternalOutLookExchangeDomain.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoCustomerTab", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoCustomerTab", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoCustomerTab.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoCustomerTabLink", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoCustomerTabLink", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoCustomerTabLink.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoVendorTab", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoVendorTab", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoVendorTab.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoVendorTabLink", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoVendorTabLink", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoVendorTabLink.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoOpportunityTab", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoOpportunityTab", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoOpportunityTab.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoOpportunityTabLink", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoOpportunityTabLink", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoOpportunityTabLink.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoCasesTab", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoCasesTab", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoCaseTab.Text = TempValue
             End If
-            TempValue = CRMLookup.fnGetDefaultSettingFromRegistry("GotoCasesTabLink", False, 0)
+            TempValue = clsConnect.fnGetDefaultSettingFromRegistry("GotoCasesTabLink", False, 0)
             If TempValue <> "notfound" Then
                 txtGotoCaseTabLink.Text = TempValue
             End If
@@ -188,7 +185,7 @@ Friend Class frmSettings
 
                 iContext = 30
                 ' A blank typed name is refused above, so only a filled slot can match here.
-                If lookupResults.ToUpper = txtDatabase.Text.ToUpper And lookupResults.ToString <> "" Then
+                If lookupResults.ToUpper = txtDatabase.Text.ToUpper And lookupResults <> "" Then
 
                     iContext = 40
                     SaveSetting("JaldaVex", "OutlookAccount", "ServerFile" & index, txtDatabase.Text)
@@ -279,15 +276,15 @@ Friend Class frmSettings
         Dim iContext As Integer = 0
         Dim sContextInfo As String = ""
 
-        Dim sStrings As String = ""
-        Dim mStrings As String = ""
-        Dim sArray() As String
-        Dim mArray() As String
-        sStrings = "OutlookExchangeDomain^GotoCustomerTab^GotoCustomerTabLink^GotoVendorTab^GotoVendorTabLink^GotoOpportunityTab^GotoOpportunityTabLink^GotoCasesTab^GotoCasesTabLink"
+        Dim sNames As String = ""
+        Dim sValues As String = ""
+        Dim aNames() As String
+        Dim aValues() As String
+        sNames = "OutlookExchangeDomain^GotoCustomerTab^GotoCustomerTabLink^GotoVendorTab^GotoVendorTabLink^GotoOpportunityTab^GotoOpportunityTabLink^GotoCasesTab^GotoCasesTabLink"
 
         ' Only the domain is trimmed. A "^" typed in any box splits that value, giving, for
         ' example, 10 values for the 9 names and shifting every later value onto the wrong name.
-        mStrings = "" & txtInternalOutLookExchangeDomain.Text.Trim & _
+        sValues = "" & txtInternalOutLookExchangeDomain.Text.Trim & _
         "^" & txtGotoCustomerTab.Text & _
                 "^" & txtGotoCustomerTabLink.Text & _
                     "^" & txtGotoVendorTab.Text & _
@@ -297,12 +294,12 @@ Friend Class frmSettings
                             "^" & txtGotoCaseTab.Text & _
                             "^" & txtGotoCaseTabLink.Text & ""
 
-        sArray = sStrings.Split("^"c)
-        mArray = mStrings.Split("^"c)
+        aNames = sNames.Split("^"c)
+        aValues = sValues.Split("^"c)
 
-        Dim lookupClass As New Connect
+        Dim clsConnect As New Connect
 
-        lookupClass.fnSetDefaultSettingFromRegistry(sArray, mArray)
+        clsConnect.fnSetDefaultSettingFromRegistry(aNames, aValues)
 
 
         Try
@@ -340,7 +337,7 @@ Friend Class frmSettings
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInternalOutLookExchangeDomain.TextChanged
+    Private Sub txtInternalOutLookExchangeDomain_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInternalOutLookExchangeDomain.TextChanged
 
     End Sub
 
