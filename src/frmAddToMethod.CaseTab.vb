@@ -14,23 +14,21 @@ Partial Public Class frmAddToMethod
         sContextInfo = ""
         Try
 
-            Dim process As WSS.Service
-            process = New WSS.Service
+            Dim wsMethod As WSS.Service
+            wsMethod = New WSS.Service
             Dim sResult As String
             sResult = ""
             Dim oXMLDoc As XmlDocument
             oXMLDoc = New XmlDocument
-            Dim sXMLError As String
-            sXMLError = ""
             Dim aXMLNode As XmlNodeList
 
             Dim oDs As DataSet
             oDs = New DataSet
             Dim sTable As String
-            Dim sAttributes As String
+            Dim sFields As String
             Dim sCriteria As String
-            Dim sIdentityIdOrRecordId As String
-            sIdentityIdOrRecordId = ""
+            Dim sSessionID As String
+            sSessionID = ""
 
             Dim strEntity As String
 
@@ -51,10 +49,10 @@ Partial Public Class frmAddToMethod
 
                 sTable = "Cases"
 
-                sAttributes = "RecordID,AssignedTo,CaseOrigin,CasePriority,CaseReason,CaseStatus,CaseType,ClosedDate,ContactEmail,ContactName,ContactPhone,CreatedBy,CreatedDate,Description,Entity,InternalComments,LastModifiedBy,LastModifiedDate,Subject"
+                sFields = "RecordID,AssignedTo,CaseOrigin,CasePriority,CaseReason,CaseStatus,CaseType,ClosedDate,ContactEmail,ContactName,ContactPhone,CreatedBy,CreatedDate,Description,Entity,InternalComments,LastModifiedBy,LastModifiedDate,Subject"
                 sCriteria = "RecordID=" & intExistingCaseNumber
                 iContext = 120
-                sResult = process.MethodAPISelect_XMLV2(strDatabase, strLogin, strPassword, sIdentityIdOrRecordId, sTable, sAttributes, sCriteria, "", "", "")
+                sResult = wsMethod.MethodAPISelect_XMLV2(strDatabase, strLogin, strPassword, sSessionID, sTable, sFields, sCriteria, "", "", "")
 
                 iContext = 130
                 If InStr(1, sResult, "MethodAPI response = ""Success""") = 0 Then
@@ -82,8 +80,6 @@ Partial Public Class frmAddToMethod
                     Exit Sub
                 End If
 
-                sXMLError = sResult
-
                 iContext = 200
                 Dim strCaseCreatedDate As String
                 Dim strCaseLastModifiedDate As String
@@ -106,7 +102,7 @@ Partial Public Class frmAddToMethod
                         Case "CaseReason" : comboCaseReason.Text = oXMLNode.InnerText
                         Case "CaseStatus" : comboCaseStatus.Text = oXMLNode.InnerText
                         Case "CaseType" : comboCaseType.Text = oXMLNode.InnerText
-                        Case "ClosedDate" : If oXMLNode.InnerText <> "" Then dtCaseCloseDate.Text = CStr(fnReturnLocalTimeFromServerUTC(oXMLNode.InnerText))
+                        Case "ClosedDate" : If oXMLNode.InnerText <> "" Then dtCaseCloseDate.Text = fnReturnLocalTimeFromServerUTC(oXMLNode.InnerText)
                         Case "ContactEmail" : txtCaseContactEmail.Text = oXMLNode.InnerText
                         Case "ContactName" : txtCaseContactName.Text = oXMLNode.InnerText
                         Case "ContactPhone" : txtCaseContactPhone.Text = oXMLNode.InnerText
@@ -128,12 +124,12 @@ Partial Public Class frmAddToMethod
 
                 iContext = 410
                 sTable = "Entity"
-                sAttributes = "RecordID,FullName,Phone,Contact,EntityType"
+                sFields = "RecordID,FullName,Phone,Contact,EntityType"
                 sCriteria = "FullName='" & Replace(strEntity, "'", "''") & "'"
 
                 iContext = 420
                 'get the entity details of the case
-                sResult = process.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, sIdentityIdOrRecordId, oDs, sTable, sAttributes, sCriteria, "", "", "")
+                sResult = wsMethod.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, sSessionID, oDs, sTable, sFields, sCriteria, "", "", "")
 
                 iContext = 430
                 If InStr(1, sResult, "MethodAPI response = ""Success""") = 0 Then
@@ -160,8 +156,6 @@ Partial Public Class frmAddToMethod
                     End If
                     Exit Sub
                 End If
-                sXMLError = sResult
-
                 iContext = 470
                 'clean up
                 aXMLNode = Nothing
@@ -329,15 +323,15 @@ Partial Public Class frmAddToMethod
             End While
 
             'remove space or vbcrlf from beginning and end
-            Dim aDemoArray() As Char
-            ReDim aDemoArray(4)
-            aDemoArray(0) = " "
-            aDemoArray(1) = Chr(160)
-            aDemoArray(2) = vbCr
-            aDemoArray(3) = vbLf
-            aDemoArray(4) = vbTab
-            txtActivityEmailMessage.Text = txtActivityEmailMessage.Text.TrimStart(aDemoArray)
-            txtActivityEmailMessage.Text = txtActivityEmailMessage.Text.TrimEnd(aDemoArray)
+            Dim aTrimChars() As Char
+            ReDim aTrimChars(4)
+            aTrimChars(0) = " "
+            aTrimChars(1) = Chr(160)
+            aTrimChars(2) = vbCr
+            aTrimChars(3) = vbLf
+            aTrimChars(4) = vbTab
+            txtActivityEmailMessage.Text = txtActivityEmailMessage.Text.TrimStart(aTrimChars)
+            txtActivityEmailMessage.Text = txtActivityEmailMessage.Text.TrimEnd(aTrimChars)
 
             'force place to beginning of email
             Me.txtActivityEmailMessage.SelectionStart = 0

@@ -19,10 +19,9 @@ Partial Public Class frmAddToMethod
             ' time.
             If MyCombo.Tag = "loaded" Then Exit Sub
 
-            Dim WSS As New WSS.Service
+            Dim wsMethod As New WSS.Service
             Dim strResponse As String = ""
             Dim xDoc As New System.Xml.XmlDocument
-            Dim strErrorOut As String = ""
             Dim myDataSet As New DataSet
             Dim xNodes As System.Xml.XmlNodeList
 
@@ -42,9 +41,8 @@ Partial Public Class frmAddToMethod
 
             iContext = 40
             Me.Cursor = Cursors.WaitCursor
-            strResponse = WSS.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", myDataSet, sTableName, sField, sWhere, "", "", sField)
+            strResponse = wsMethod.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", myDataSet, sTableName, sField, sWhere, "", "", sField)
 
-            iContext = 50
             'Version History
             'Version 7.0.6 - Tolerance of results without <MethodAPI> tags
             iContext = 50
@@ -82,7 +80,6 @@ Partial Public Class frmAddToMethod
                 End If
                 Exit Sub
             End If
-            strErrorOut = strResponse
             iContext = 160
             xNodes = Nothing
             xDoc = Nothing
@@ -118,16 +115,15 @@ Partial Public Class frmAddToMethod
         Dim sContextInfo As String = ""
 
         Try
-            Dim WSS As New WSS.Service
+            Dim wsMethod As New WSS.Service
             Dim strResponse As String = ""
             Dim xDoc As New System.Xml.XmlDocument
             Dim strSRSURL As String = ""
 
             iContext = 40
             Me.Cursor = Cursors.WaitCursor
-            strResponse = WSS.MethodAPIGetScreenURLV2(strDatabase, strLogin, strPassword, "", strTabLinkName, strTabName, sRecordID)
+            strResponse = wsMethod.MethodAPIGetScreenURLV2(strDatabase, strLogin, strPassword, "", strTabLinkName, strTabName, sRecordID)
 
-            iContext = 50
             'Version History
             'Version 7.0.6 - Tolerance of results without <MethodAPI> tags
             iContext = 50
@@ -237,35 +233,31 @@ Partial Public Class frmAddToMethod
         'Version 5.9.3 - Changed the event to SelectedIndexChanged to give a chance for the parent to auto-select without triggering the event
         'Reference 1 = Added iContext positioned Error Handling
         'Reference 2 = Adding error handling for blank Login information
-        Dim strFunctionCall As String = ""
         Dim iContext As Int32 = 0
         Dim sContextInfo As String = ""
 
         'Defined for help in logging down the issue
-        Dim sDatabase As String = ""
         Dim sLogin As String = ""
         Dim sPassword As String = ""
 
         'Initialize Variables
-        Dim strTemp As String = ""
+        Dim strServerFile As String = ""
         Dim iCount As Int32
 
         Try
-            iContext = 10
-
             iContext = 30
             'Load the Reg File
             For iCount = 1 To 10
                 iContext = 40
-                strTemp = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & iCount, "")
-                If comboCompanyAccount.Text.Trim <> "" And comboCompanyAccount.Text.Trim = strTemp Then
+                strServerFile = GetSetting("JaldaVex", "OutlookAccount", "ServerFile" & iCount, "")
+                If comboCompanyAccount.Text.Trim <> "" And comboCompanyAccount.Text.Trim = strServerFile Then
                     iContext = 50
                     sLogin = GetSetting("JaldaVex", "OutlookAccount", "Login" & iCount, "")
                     iContext = 60
                     ' The stored password is decrypted before use. strDatabase, strLogin and
                     ' strPassword then feed every web service call on this form.
                     sPassword = Encryption.DecryptText(GetSetting("JaldaVex", "OutlookAccount", "Pass" & iCount, ""))
-                    strDatabase = strTemp
+                    strDatabase = strServerFile
                     strLogin = sLogin
                     strPassword = sPassword
                     ' Records the chosen server under CurrentOutlook\ServerName.
@@ -321,9 +313,9 @@ Partial Public Class frmAddToMethod
             ' Example: checked on 10 March, the date becomes 17 March.
             If dtActivityFollowUpDate.Text = "" Then dtActivityFollowUpDate.Text = DateAdd(DateInterval.Day, 7, Now) 'Set the follow-up date to 7 days in the future
             'DefaultSettingsSet
-            Dim Connect As New Connect
+            Dim clsConnect As New Connect
             Dim strDefaultSetting As String = ""
-            strDefaultSetting = Connect.fnGetDefaultSettingFromRegistry("ActivityFollowUpType", False, 0)
+            strDefaultSetting = clsConnect.fnGetDefaultSettingFromRegistry("ActivityFollowUpType", False, 0)
             ' "notfound" is the lookup's no-value result, and the default type is applied only
             ' when something was found and the field is blank.
             If strDefaultSetting <> "notfound" And comboActivityFollowUpType.Text = "" Then comboActivityFollowUpType.Text = strDefaultSetting

@@ -23,13 +23,12 @@ Partial Public Class frmAddToMethod
             Call subLoadAccountFromRegistry()
             iContext = 20
             radAddActivityFor.SelectedIndex = 0
-            iContext = 30
             iContext = 40
             ' If there is no sender address, both search boxes keep whatever text they already
             ' had.
             If Not strSenderEmailAddress(1) Is Nothing Then
-                txtSearch1.Text = strSenderEmailAddress(1).ToString
-                txtSearch2.Text = strSenderEmailAddress(1).ToString
+                txtSearch1.Text = strSenderEmailAddress(1)
+                txtSearch2.Text = strSenderEmailAddress(1)
             End If
             If strDatabase.Trim = "" Then
                 Me.Cursor = Cursors.Default

@@ -22,11 +22,10 @@ Partial Public Class frmAddToMethod
         Dim strWhere As String
 
         Try
-            Dim WSS As New WSS.Service
+            Dim wsMethod As New WSS.Service
             Dim strXMLResults As String = ""
             Dim xmlDoc As New XmlDocument
-            Dim strLastResponse As String = ""
-            Dim MessageDS As New DataSet
+            Dim EntityDS As New DataSet
             Dim strCustomer As String = ""
 
             ' The lists are filled on both paths, before the record or the saved defaults set
@@ -47,9 +46,9 @@ Partial Public Class frmAddToMethod
                 'Get Records from Opportunity
                 strTables = "Opportunity" 'Select Opportunity
                 strFields = "RecordID,Amount,AssignedTo,Campaign,CloseDate,CreatedBy,CreatedDate,Customer,Description,ExpectedRevenue,LastModifiedBy,LastModifiedDate,LeadSource,Name,NextStep,OpportunityStage,OpportunityType,ProbabilityPercent"
-                strWhere = "RecordID=" & CStr(intExistingOpportunityNumber)
+                strWhere = "RecordID=" & intExistingOpportunityNumber
                 iContext = 120
-                strXMLResults = WSS.MethodAPISelect_XMLV2(strDatabase, strLogin, strPassword, "", strTables, strFields, strWhere, "", "", "")
+                strXMLResults = wsMethod.MethodAPISelect_XMLV2(strDatabase, strLogin, strPassword, "", strTables, strFields, strWhere, "", "", "")
                 iContext = 130
                 ' Success is detected only by this exact attribute text in the reply. Anything
                 ' else is treated as an error, and the form is left as it was.
@@ -83,8 +82,6 @@ Partial Public Class frmAddToMethod
                     ' Leaving here skips the tab switch and does not update the last-selected
                     ' fields, so they still describe the previous successful load.
                     Exit Sub
-                Else
-                    strLastResponse = strXMLResults
                 End If
 
                 'Response is in xml let us parse
@@ -110,7 +107,7 @@ Partial Public Class frmAddToMethod
                         Case "CloseDate"
                             iContext = 260
                             ' Dates come from the server in UTC and are shown in local time.
-                            If Node.InnerText <> "" Then dtOpportunityCloseDate.Text = fnReturnLocalTimeFromServerUTC((Node.InnerText))
+                            If Node.InnerText <> "" Then dtOpportunityCloseDate.Text = fnReturnLocalTimeFromServerUTC(Node.InnerText)
                         Case "CreatedDate"
                             strCreatedDate = Node.InnerText
                         Case "CreatedBy"
@@ -136,7 +133,7 @@ Partial Public Class frmAddToMethod
                         Case "OpportunityType"
                             comboOpportunityType.Text = Node.InnerText
                         Case "ProbabilityPercent"
-                            txtOpportunityProbabilityPercent.Text = Node.InnerText()
+                            txtOpportunityProbabilityPercent.Text = Node.InnerText
                     End Select
                 Next Node
 
@@ -153,9 +150,9 @@ Partial Public Class frmAddToMethod
                 ' not end the string literal in the where clause.
                 strWhere = "FullName='" & Replace(strCustomer, "'", "''") & "'"
                 iContext = 420
-                ' This variant fills MessageDS with the rows. The returned string is still checked
+                ' This variant fills EntityDS with the rows. The returned string is still checked
                 ' for the success marker.
-                strXMLResults = WSS.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", MessageDS, strTables, strFields, strWhere, "", "", "")
+                strXMLResults = wsMethod.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", EntityDS, strTables, strFields, strWhere, "", "", "")
                 iContext = 430
                 If InStr(1, strXMLResults, "MethodAPI response = ""Success""") = 0 Then
                     iContext = 440
@@ -181,8 +178,6 @@ Partial Public Class frmAddToMethod
                         MsgBox(strXMLResults, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
                     End If
                     Exit Sub
-                Else
-                    strLastResponse = strXMLResults
                 End If
 
                 iContext = 470
@@ -191,17 +186,17 @@ Partial Public Class frmAddToMethod
                 xmlDoc = Nothing
                 ' If several entities share the customer's full name, the last row wins. If none
                 ' match, the entity arguments keep the values the caller passed in.
-                For Each MessageDR As DataRow In MessageDS.Tables(0).Rows
+                For Each EntityDR As DataRow In EntityDS.Tables(0).Rows
                     iContext = 480
 
                     ' EntityRecordID is an Integer, so the text from the row is converted
                     ' implicitly when it is assigned.
-                    EntityRecordID = MessageDR("RecordID").ToString
-                    strFullName = MessageDR("FullName").ToString
-                    strPhone = MessageDR("Phone").ToString
-                    strContact = MessageDR("Contact").ToString
-                    strEntityType = MessageDR("EntityType").ToString
-                Next MessageDR
+                    EntityRecordID = EntityDR("RecordID").ToString
+                    strFullName = EntityDR("FullName").ToString
+                    strPhone = EntityDR("Phone").ToString
+                    strContact = EntityDR("Contact").ToString
+                    strEntityType = EntityDR("EntityType").ToString
+                Next EntityDR
             Else
                 iContext = 500
                 'Set defaults we have no Opportunity

@@ -16,7 +16,6 @@ Partial Public Class frmAddToMethod
         Dim sContextInfo As String = ""
         Dim strInsertFieldSeparator As String = "^"
         Dim aInsertFields(), aInsertValues() As String ' string arrays used to pass the fields and values
-        Dim ds As DataSet
         Dim dblExpectedRevenue As Double
         Dim xAttr As XmlAttribute
         Dim nodeList As XmlNodeList
@@ -29,9 +28,7 @@ Partial Public Class frmAddToMethod
             Dim ws As WSS.Service = New WSS.Service
             Dim strMethodAPIReturnXML As String = ""
             Dim xdoc As XmlDocument = New XmlDocument
-            Dim strEntityCode As String = ""
 
-            ds = New DataSet
             iRecordID = -1
 
             If txtOpportunityName.Text = "" Then
@@ -160,8 +157,6 @@ Partial Public Class frmAddToMethod
                 strMethodAPIReturnXML = ws.MethodAPIUpdateV2(strDatabase, strLogin, strPassword, "", "Opportunity", aInsertFields, aInsertValues, txtOpportunityNo.Text.Trim)
             End If
 
-            iContext = 50
-
             iContext = 220
             ' Success is found by a plain substring search for the exact text MethodAPI response =
             ' "Success, including the spaces around the equals sign. A success reply written any
@@ -239,7 +234,6 @@ Partial Public Class frmAddToMethod
         Dim sContextInfo As String = ""
         Dim strInsertFieldSeparator As String = "^"
         Dim aInsertFields(), aInsertValues() As String ' string arrays used to pass the fields and values
-        Dim ds As DataSet
         Dim xAttr As XmlAttribute
         Dim nodeList As XmlNodeList
 
@@ -251,9 +245,7 @@ Partial Public Class frmAddToMethod
             Dim ws As WSS.Service = New WSS.Service
             Dim strMethodAPIReturnXML As String = ""
             Dim xdoc As XmlDocument = New XmlDocument
-            Dim strEntityCode As String = ""
 
-            ds = New DataSet
             iRecordID = -1
 
             If txtCaseSubject.Text = "" Then
@@ -392,8 +384,6 @@ Partial Public Class frmAddToMethod
                 ' Updating an existing Case
                 strMethodAPIReturnXML = ws.MethodAPIUpdateV2(strDatabase, strLogin, strPassword, "", "Cases", aInsertFields, aInsertValues, txtCaseNo.Text.Trim)
             End If
-
-            iContext = 50
 
             iContext = 220
             If InStr(1, strMethodAPIReturnXML, "MethodAPI response = ""Success") = 0 Then ' If we didn't get a success response back from the MethodAPI, then something went wrong

@@ -16,10 +16,8 @@ Partial Public Class frmAddToMethod
             Dim objService As WSS.Service = New WSS.Service
             Dim strResponse As String = ""
             Dim xmlReply As New Xml.XmlDocument
-            Dim strReturnValue As String = ""
 
 
-            Dim dsData As New DataSet
             Dim lngRecordTag As Long = -1
             Dim ActivityRecordID As Integer = -1
             Dim ActivityRecord As Integer = -1
@@ -197,7 +195,6 @@ Partial Public Class frmAddToMethod
             Me.Cursor = Cursors.WaitCursor
 
             strResponse = objService.MethodAPIInsertV2(strDatabase, strLogin, strPassword, "", "Activity", FieldsList, DataList)
-            iContext = 50
             iContext = 220
             ' Success is detected by searching the raw reply for the literal text MethodAPI
             ' response = "Success, so any change in spacing or quoting in the reply counts as a
@@ -320,7 +317,6 @@ Partial Public Class frmAddToMethod
                 iContext = 420
                 Me.Cursor = Cursors.WaitCursor
                 strResponse = objService.MethodAPIInsertV2(strDatabase, strLogin, strPassword, "", "Activity", FieldsList, DataList)
-                iContext = 430
                 iContext = 440
                 If InStr(1, strResponse, "MethodAPI response = ""Success") = 0 Then
                     iContext = 450

@@ -15,7 +15,6 @@ Partial Public Class frmAddToMethod
             Dim wsMethod As New WSS.Service
             Dim strResponse As String = ""
             Dim xmlDoc As New System.Xml.XmlDocument
-            Dim strError As String = ""
 
 
             Dim ds As New DataSet
@@ -126,9 +125,6 @@ Partial Public Class frmAddToMethod
                 Exit Sub
 
             Else
-                strError = strResponse
-
-
                 Dim bindingSource1 As New BindingSource
                 bindingSource1.DataSource = ds
                 ' Assumes a successful call filled at least one table. Otherwise Tables(0) throws.
@@ -171,7 +167,6 @@ Partial Public Class frmAddToMethod
 
                 Case "case"
 
-                    intStep = 50
                     intStep = 40
                     Cursor = Cursors.WaitCursor
                     ' strCaseSelectCriteria is still empty when comboSearch2 was disabled.
@@ -204,9 +199,6 @@ Partial Public Class frmAddToMethod
                         Exit Sub
 
                     Else
-                        strError = strResponse
-
-
                         Dim bindingSource2 As New BindingSource
                         bindingSource2.DataSource = ds2
                         bindingSource2.DataMember = ds2.Tables(0).TableName
@@ -264,9 +256,6 @@ Partial Public Class frmAddToMethod
                         Exit Sub
 
                     Else
-                        strError = strResponse
-
-
                         Dim bindingSource2 As New BindingSource
                         bindingSource2.DataSource = ds3
                         bindingSource2.DataMember = ds3.Tables(0).TableName

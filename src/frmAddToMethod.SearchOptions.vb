@@ -22,7 +22,6 @@ Partial Public Class frmAddToMethod
             Dim methodApi As SyreVik.WSS.Service = New SyreVik.WSS.Service()
             Dim result As String = ""
             Dim xmlDoc As XmlDocument = New XmlDocument()
-            Dim MethodApiResult As String = ""
             Dim iRowIndex As Integer
 
             iContext = 20
@@ -68,12 +67,10 @@ Partial Public Class frmAddToMethod
                 End If
                 ' The combo was already cleared above, so after a failure it stays empty.
                 Exit Sub
-            Else
-                MethodApiResult = result
             End If
 
             iContext = 100
-            xmlDoc.LoadXml(MethodApiResult)
+            xmlDoc.LoadXml(result)
 
             iContext = 110
             xNodeList = xmlDoc.GetElementsByTagName("Record")
@@ -136,14 +133,12 @@ Partial Public Class frmAddToMethod
             Dim methodApi As SyreVik.WSS.Service = New SyreVik.WSS.Service()
             Dim result As String = ""
             Dim xmlDoc As XmlDocument = New XmlDocument()
-            Dim MethodApiResult As String = ""
             Dim iRowIndex As Integer
 
             iContext = 20
             Me.comboSearch2.Items.Clear()
             iContext = 30
             Me.comboSearch2.Sorted = True
-            iContext = 40
             Dim strValue As String
             Dim strTableName As String
 
@@ -190,12 +185,10 @@ Partial Public Class frmAddToMethod
                     MsgBox(result, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
                 End If
                 Exit Sub
-            Else
-                MethodApiResult = result
             End If
 
             iContext = 100
-            xmlDoc.LoadXml(MethodApiResult)
+            xmlDoc.LoadXml(result)
 
             iContext = 110
             xNodeList = xmlDoc.GetElementsByTagName("Record")
@@ -270,7 +263,6 @@ Partial Public Class frmAddToMethod
         Try
             Dim strValue As String
             Me.Cursor = Cursors.WaitCursor
-            iContext = 10
             iContext = 20
             strValue = CStr(Me.radAddActivityFor.Properties.Items(Me.radAddActivityFor.SelectedIndex).Value)
             iContext = 30
@@ -419,8 +411,6 @@ Partial Public Class frmAddToMethod
                     ' matching one. A decryption error stops the loop and leaves the list partly
                     ' filled.
                     strPassword = Encryption.DecryptText(strScrambledPassword)
-                    iContext = 70
-
                     iContext = 80
                     Me.comboCompanyAccount.Items.Add(strServerName)
                     iContext = 90

@@ -2,16 +2,13 @@ Imports Microsoft.Office.Interop
 Partial Public Class frmAddToMethod
 	Inherits System.Windows.Forms.Form
 
-#Region "Out of Scope"
+#Region "View in Browser"
 	''' <summary>
 	''' Opens the opportunity in the browser, using the registry tab and link settings when present.
 	''' </summary>
 	Private Sub lblOpportunityViewInBrowser_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblOpportunityViewInBrowser.LinkClicked
-		Dim lngErr As Integer = 10
-
 		Dim clsReg As New Connect
 		Dim strDefault As String = ""
-		Dim strNoLinkCreated As String = ""
 
 		Dim strSelection As String = ""
 		Dim strSelectedTabLink As String = ""
@@ -44,12 +41,9 @@ Partial Public Class frmAddToMethod
 	End Sub
 
 	Private Sub lblActivityViewInBrowser_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblActivityViewInBrowser.LinkClicked
-		Dim lngErr As Integer = 10
-
 		Dim clsReg As New Connect
 
 		Dim strDefault As String = ""
-		Dim strNoLinkCreated As String = ""
 
 		Dim strSelection As String = ""
 		Dim strSelectedTabLink As String = ""
@@ -92,12 +86,9 @@ Partial Public Class frmAddToMethod
 	End Sub
 
 	Private Sub lblCaseViewInBrowser_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblCaseViewInBrowser.LinkClicked
-		Dim lngErr As Integer = 10
-
 		Dim clsReg As New Connect
 
 		Dim strDefault As String = ""
-		Dim strNoLinkCreated As String = ""
 
 		Dim strSelection As String = ""
 		Dim strSelectedTabLink As String = ""
