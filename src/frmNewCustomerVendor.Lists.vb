@@ -41,11 +41,10 @@ Partial Public Class frmNewCustomerVendor
 
             ' Make a Web object.
             Dim MyService As New SyreVik.WSS.Service
-            Dim XMLResponseXMLDoc As String = ""
+            Dim XMLResponse As String = ""
             ' Make an XML DOM object.
             Dim XMLDom As New System.Xml.XmlDocument
             Dim recList As System.Xml.XmlNodeList
-            Dim XMLDomResponse As String = ""
             Dim rec As System.Xml.XmlNode
             Dim recAtr As System.Xml.XmlAttribute
             iContext = 20
@@ -76,24 +75,24 @@ Partial Public Class frmNewCustomerVendor
             iContext = 40
             Me.Cursor = Cursors.WaitCursor
 
-            XMLResponseXMLDoc = MyService.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Vendor")
+            XMLResponse = MyService.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Vendor")
 
             Me.Cursor = Cursors.Default
             iContext = 50
 
             ' Success is a plain text search for this exact attribute text, spaces included. A
             ' response written any other way is treated as a failure.
-            If InStr(1, XMLResponseXMLDoc, "MethodAPI response = ""Success""") = 0 Then
+            If InStr(1, XMLResponse, "MethodAPI response = ""Success""") = 0 Then
                 iContext = 60
                 ' A reply that is not XML is shown to the user as it stands. An XML reply has its
                 ' response attribute shown instead.
-                If Strings.Left(XMLResponseXMLDoc, Len("<?xml")) <> "<?xml" Then
+                If Strings.Left(XMLResponse, Len("<?xml")) <> "<?xml" Then
                     'MethodAPI code failure.  Most likely a license limitation or improper loading of the MethodAPI wsdl causing not license errors.
                     Me.Cursor = Cursors.Default
-                    MsgBox(XMLResponseXMLDoc, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
+                    MsgBox(XMLResponse, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
                 Else
                     iContext = 70
-                    XMLDom.LoadXml(XMLResponseXMLDoc)
+                    XMLDom.LoadXml(XMLResponse)
                     recList = XMLDom.GetElementsByTagName("MethodAPI")
                     For Each recAtr In recList.Item(0).Attributes
                         iContext = 80
@@ -107,9 +106,8 @@ Partial Public Class frmNewCustomerVendor
                 Exit Sub
             End If
 
-            XMLDomResponse = XMLResponseXMLDoc
             iContext = 100
-            XMLDom.LoadXml(XMLDomResponse)
+            XMLDom.LoadXml(XMLResponse)
             iContext = 110
             recList = XMLDom.GetElementsByTagName("Record")
             iContext = 120
@@ -128,11 +126,9 @@ Partial Public Class frmNewCustomerVendor
                         ' affect the lists.
                         Case UCase("SupportsAdd"), UCase("SupportsEdit"), UCase("IsRequired"), UCase("MaxSize")
                         Case UCase("DataType")
-                            Dim MyXML As String = MyFieldName.ToUpper()
                             ' Every name listed here is kept out of the lists. Only names that
-                            ' reach Case Else are offered. Because Select Case takes the first
-                            ' match, the repeated names have no effect.
-                            Select Case MyXML
+                            ' reach Case Else are offered.
+                            Select Case MyFieldName.ToUpper()
                                 Case "RecordID".ToUpper()
                                 Case "FullName".ToUpper()
                                 Case "EntityType".ToUpper()
@@ -163,12 +159,9 @@ Partial Public Class frmNewCustomerVendor
                                 Case "VendorTaxIdent".ToUpper()
                                 Case "CreditLimit".ToUpper()
                                 Case "IsVendorEligibleFor1099".ToUpper()
-                                Case "IsVendorEligibleFor1099".ToUpper()
                                 Case "IsLeadStatusOnly".ToUpper()
                                 Case "IsActive".ToUpper()
                                 Case "Balance".ToUpper()
-                                Case "EntityType".ToUpper()
-                                Case "FullName".ToUpper()
                                 Case "Sublevel".ToUpper()
                                 Case "TotalBalance".ToUpper()
                                 Case Else
@@ -230,37 +223,33 @@ Partial Public Class frmNewCustomerVendor
             End If
 
             Dim MyService As New SyreVik.WSS.Service
-            Dim XMLResponseXMLDoc As String = ""
+            Dim XMLResponse As String = ""
             ' Make an XML DOM object.
             Dim XMLDom As New System.Xml.XmlDocument
             Dim recList As System.Xml.XmlNodeList
             Dim recAtr As System.Xml.XmlAttribute
-            Dim XMLDomResponse As String = ""
 
             Dim ds As New DataSet
             iContext = 20
 
             MyCombo.Items.Clear()
 
-            iContext = 30
-
             iContext = 40
             Me.Cursor = Cursors.WaitCursor
             ' The rows are read from ds after this call, so the call must leave at least one table
             ' in ds. If it does not, ds.Tables(0) throws and the Catch below reports it.
-            XMLResponseXMLDoc = MyService.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", ds, sTableName, sField, sWhere, "", "", sField)
+            XMLResponse = MyService.MethodAPISelect_DataSetV2(strDatabase, strLogin, strPassword, "", ds, sTableName, sField, sWhere, "", "", sField)
 
             iContext = 50
-            iContext = 50
-            If InStr(1, XMLResponseXMLDoc, "MethodAPI response = ""Success""") = 0 Then
+            If InStr(1, XMLResponse, "MethodAPI response = ""Success""") = 0 Then
                 iContext = 60
-                If Strings.Left(XMLResponseXMLDoc, Len("<?xml")) <> "<?xml" Then
+                If Strings.Left(XMLResponse, Len("<?xml")) <> "<?xml" Then
                     'MethodAPI code failure.  Most likely a license limitation or improper loading of the MethodAPI wsdl causing not license errors.
                     Me.Cursor = Cursors.Default
-                    MsgBox(XMLResponseXMLDoc, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
+                    MsgBox(XMLResponse, MsgBoxStyle.Exclamation, "Error returned from MethodAPI")
                 Else
                     iContext = 70
-                    XMLDom.LoadXml(XMLResponseXMLDoc)
+                    XMLDom.LoadXml(XMLResponse)
                     recList = XMLDom.GetElementsByTagName("MethodAPI")
                     For Each recAtr In recList.Item(0).Attributes
                         iContext = 80
@@ -273,8 +262,6 @@ Partial Public Class frmNewCustomerVendor
                 ' Leaves the combo empty and not marked loaded.
                 Exit Sub
             End If
-
-            XMLDomResponse = XMLResponseXMLDoc
 
             iContext = 160
             recList = Nothing
@@ -326,14 +313,14 @@ Partial Public Class frmNewCustomerVendor
                 Exit Sub
             End If
 
-            If (XtraTabControl1.SelectedTabPage) Is Nothing Then
+            If XtraTabControl1.SelectedTabPage Is Nothing Then
                 Exit Sub
             End If
 
             ' Pages are matched by their Name text, exactly and with case. A page renamed in the
             ' designer falls to Case Else and its lists are never filled. The odd capital in the
             ' last name has to stay as it is.
-            Select Case DirectCast(XtraTabControl1.SelectedTabPage, DevExpress.XtraTab.XtraTabPage).Name
+            Select Case XtraTabControl1.SelectedTabPage.Name
                 Case "XtraTabPageCustomerAdditionalInfo"
                     iContext = 30
                     subLoadCombo(comboCustomerType, "CustomerType", "FullName", "IsActive=1")
@@ -376,17 +363,17 @@ Partial Public Class frmNewCustomerVendor
     Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Dim iContext As Integer = 10
         Dim sContextInfo As String = ""
-        Dim Context As String = ""
+        Dim sCustomerOrVendor As String = ""
         Try
 
             '----------------------------------------------
             'write to Actor to create the customer
             '----------------------------------------------
 
-            Context = CType((radNewLeadCustomerVendor.Properties.Items(radNewLeadCustomerVendor.SelectedIndex).Value), String)
+            sCustomerOrVendor = CType(radNewLeadCustomerVendor.Properties.Items(radNewLeadCustomerVendor.SelectedIndex).Value, String)
             ' The match is exact and case-sensitive. A selected value other than these two calls
             ' neither save routine.
-            Select Case Context
+            Select Case sCustomerOrVendor
                 Case "customer"
                     fnSaveCustomer()
                 Case "vendor"

@@ -32,13 +32,11 @@ Partial Public Class frmNewCustomerVendor
             Dim ws As New WSS.Service
             Dim sRet As String = ""
             Dim xmlDoc As New System.Xml.XmlDocument()
-            Dim productErrors As XmlNodeList
-            Dim strReturnAttribute As String = ""
+            Dim xmlNodes As XmlNodeList
             Dim xmlAttr As Xml.XmlAttribute
 
-            Dim dsReturnData As New Data.DataSet()
             ' Stays -1 unless the success reply carries a RecordID attribute.
-            Dim ProductRecordID As Long = -1
+            Dim CustomerRecordID As Long = -1
 
 
             Dim datData As Date
@@ -339,8 +337,6 @@ Partial Public Class frmNewCustomerVendor
             Dim arrColumnNames As String() = sSQLColumns.Split(CType(sDelimiter, Char))
             Dim arrDataValues As String() = sSQLData.Split(CType(sDelimiter, Char))
 
-            iContext = 900
-
             iContext = 40
             ' The service call runs synchronously, so the wait cursor stays on until one of the
             ' branches below resets it before showing a message.
@@ -348,9 +344,6 @@ Partial Public Class frmNewCustomerVendor
 
             sRet = ws.MethodAPIInsertV2(strDatabase, strLogin, strPassword, "", "Customer", arrColumnNames, arrDataValues)
 
-            iContext = 50
-
-            iContext = 50
             iContext = 1000
             ' Success is judged only by finding this exact text in the raw reply. Any reply
             ' without it is treated as an error.
@@ -366,9 +359,9 @@ Partial Public Class frmNewCustomerVendor
                     iContext = 70
                     xmlDoc.LoadXml(sRet)
 
-                    productErrors = xmlDoc.GetElementsByTagName("MethodAPI")
+                    xmlNodes = xmlDoc.GetElementsByTagName("MethodAPI")
 
-                    For Each xmlAttr In productErrors.Item(0).Attributes
+                    For Each xmlAttr In xmlNodes.Item(0).Attributes
                         iContext = 80
                         If xmlAttr.Name = "response" Then
                             Cursor = Cursors.Default
@@ -389,13 +382,13 @@ Partial Public Class frmNewCustomerVendor
                 'success, get the RecordID and return it                   
                 xmlDoc.LoadXml(sRet)
 
-                productErrors = xmlDoc.GetElementsByTagName("MethodAPI")
+                xmlNodes = xmlDoc.GetElementsByTagName("MethodAPI")
 
                 ' The record number is read from the RecordID attribute of the first MethodAPI
                 ' element. If the attribute is missing, the value stays -1.
-                For Each xmlAttr In productErrors.Item(0).Attributes
+                For Each xmlAttr In xmlNodes.Item(0).Attributes
                     If xmlAttr.Name = "RecordID" Then
-                        ProductRecordID = CLng(xmlAttr.InnerText)
+                        CustomerRecordID = CLng(xmlAttr.InnerText)
                     End If
                 Next
 
@@ -403,11 +396,11 @@ Partial Public Class frmNewCustomerVendor
 
                 iContext = 1600
 
-                productErrors = Nothing
+                xmlNodes = Nothing
                 xmlDoc = Nothing
                 ' A record number above 2,147,483,647 makes CInt throw an OverflowException. The
                 ' Catch block reports it, and the method returns False.
-                NewCustomerRecordID = CInt(ProductRecordID)
+                NewCustomerRecordID = CInt(CustomerRecordID)
                 ' The form is hidden rather than disposed, so the caller can still read
                 ' NewCustomerRecordID and the form's fields.
                 Me.Hide()

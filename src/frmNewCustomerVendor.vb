@@ -40,10 +40,9 @@ Partial Public Class frmNewCustomerVendor
             Dim objXmlNode As XmlNode
             Dim objXmlNodeList As XmlNodeList
 
-            Dim WSS As New SyreVik.WSS.Service
+            Dim wsMethod As New SyreVik.WSS.Service
             Dim sFieldListXML As String = ""
             Dim doc As New XmlDocument
-            Dim sResults_xml As String = ""
             iContext = 20
             ' The "loaded" tag is set only after a full successful pass, so a failed or aborted
             ' load leaves it unset and the next call asks the service again.
@@ -74,7 +73,7 @@ Partial Public Class frmNewCustomerVendor
             ' restores the default cursor.
             Me.Cursor = Cursors.WaitCursor
 
-            sFieldListXML = WSS.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Customer")
+            sFieldListXML = wsMethod.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Customer")
 
             Me.Cursor = Cursors.Default
 
@@ -111,12 +110,10 @@ Partial Public Class frmNewCustomerVendor
                 ' Any non-success reply ends here. The pickers have already been cleared and the
                 ' tag is still unset, so they stay empty until a later call succeeds.
                 Exit Sub
-            Else
-                sResults_xml = sFieldListXML
             End If
 
             iContext = 100
-            doc.LoadXml(sResults_xml)
+            doc.LoadXml(sFieldListXML)
             iContext = 110
             objXmlNodeList = doc.GetElementsByTagName("Record")
             iContext = 120
@@ -312,15 +309,11 @@ Partial Public Class frmNewCustomerVendor
             Dim objXmlNode As XmlNode
             Dim objXmlNodeList As XmlNodeList
 
-            Dim WSS As New SyreVik.WSS.Service
+            Dim wsMethod As New SyreVik.WSS.Service
             Dim sFieldListXML As String = ""
             Dim doc As New XmlDocument
-            Dim sResults_xml As String = ""
             iContext = 20
 
-            Dim sComboValue As String = ""
-
-            sComboValue = MyComboValue.Text
             ' The value picker is cleared before the request, so on any failure it is left empty
             ' with no text and no tag.
             MyComboValue.Items.Clear()
@@ -330,7 +323,7 @@ Partial Public Class frmNewCustomerVendor
             iContext = 40
             Me.Cursor = Cursors.WaitCursor
 
-            sFieldListXML = WSS.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Customer")
+            sFieldListXML = wsMethod.MethodAPIFieldListV2(strDatabase, strLogin, strPassword, "", "Customer")
 
             Me.Cursor = Cursors.Default
 
@@ -361,12 +354,10 @@ Partial Public Class frmNewCustomerVendor
                 End If
 
                 Exit Sub
-            Else
-                sResults_xml = sFieldListXML
             End If
 
             iContext = 100
-            doc.LoadXml(sResults_xml)
+            doc.LoadXml(sFieldListXML)
             iContext = 110
             objXmlNodeList = doc.GetElementsByTagName("Record")
             iContext = 120
