@@ -7,8 +7,8 @@ Partial Public Class frmAddToMethod
     'Global Declarations
 
     Private Function fnSaveActivity() As Boolean
-        ' iContext records the last step reached and is shown in the error message. Some values
-        ' repeat (30, 50), so a reported number can match more than one step.
+        ' iContext records the last step reached and is shown in the error message. The value 30
+        ' is set twice, so a reported 30 can match more than one step.
         Dim iContext As Integer = 10
         Dim sContextInfo As String = ""
         Try
